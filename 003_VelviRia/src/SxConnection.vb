@@ -1,0 +1,164 @@
+Imports System.Net.Sockets
+
+''' <summary>
+''' Client for one instrument over TCP port 2100; every request is one fixed header followed by one
+''' reply header.
+''' </summary>
+Public Class SxConnection
+
+    Private TxHeader(20) As Byte
+    Private RxHeader(20) As Byte
+
+    Private tcpClient As TcpClient
+    Private networkStream As NetworkStream
+    Private LastError As String
+    Private Connected As Boolean = False
+    Public RemoteDisabledError As Boolean
+
+    Public Function GetErrorString() As String
+        Return LastError
+    End Function
+
+    Public Function Connect(ClientAddr As String) As Boolean
+
+        ' Create a TcpClient.
+        tcpClient = New TcpClient
+        Try
+            tcpClient.Connect(ClientAddr, 2100)
+        Catch ex As Exception
+            Connected = False
+            Return False
+        End Try
+
+        networkStream = tcpClient.GetStream
+
+        If networkStream.CanWrite And networkStream.CanRead Then
+            Connected = tcpClient.Connected
+        Else
+            Connected = False
+            If Not networkStream.CanRead Then
+                LastError = "write error"
+                tcpClient.Close()
+            ElseIf Not networkStream.CanWrite Then
+                LastError = "read error"
+                tcpClient.Close()
+            End If
+        End If
+        Return Connected
+
+    End Function
+
+    Public Sub Close()
+        tcpClient.Close()
+        Connected = False
+    End Sub
+
+    ''' <summary>
+    ''' Writes one 20-byte header, reads one 20-byte reply and returns reply bytes 16-19. TxHeader
+    ''' and RxHeader are shared, so calls must not overlap.
+    ''' </summary>
+    Private Function SendSxMsg(CommandType As Int16, CommandId As Int16, ItemIndex As Integer, DataValue As Integer, StringLength As Int16) As Integer
+
+        TxHeader(0) = &H12
+        TxHeader(1) = &HCB
+        TxHeader(2) = &H5A
+        TxHeader(3) = &HA5
+
+        ' Fields are little-endian; bytes 10 and 11 are never set and stay zero.
+        TxHeader(4) = CommandType And &HFF
+        TxHeader(5) = CommandType >> 8
+        TxHeader(6) = CommandId And &HFF
+        TxHeader(7) = CommandId >> 8
+        TxHeader(8) = StringLength And &HFF
+        TxHeader(9) = StringLength >> 8
+        TxHeader(12) = ItemIndex And &HFF
+        TxHeader(13) = (ItemIndex >> 8) And &HFF
+        TxHeader(14) = (ItemIndex >> 16) And &HFF
+        TxHeader(15) = (ItemIndex >> 24) And &HFF
+        TxHeader(16) = DataValue And &HFF
+        TxHeader(17) = (DataValue >> 8) And &HFF
+        TxHeader(18) = (DataValue >> 16) And &HFF
+        TxHeader(19) = (DataValue >> 24) And &HFF
+
+        ' Cleared on each exchange so the flag describes only the latest reply.
+        RemoteDisabledError = False
+
+        networkStream.Write(TxHeader, 0, 20)
+
+        networkStream.Read(RxHeader, 0, 20)
+
+        If (RxHeader(0) <> &H12) Or (RxHeader(1) <> &HCB) Or (RxHeader(2) <> &H5A) Or (RxHeader(3) <> &HA5) Then
+            LastError = "Invalid MagicNo"
+        End If
+
+        ' Reply bytes 4-5 hold the acknowledgement; 1 means NACK.
+        Dim valueNack As Int16 = RxHeader(4) + RxHeader(5) * 256.0
+        If (valueNack = 1) Then
+            LastError = "NACK"
+        Else
+            LastError = "None"
+        End If
+        Dim rdv As Integer
+        Try
+
+
+            ' Converting this Double sum to Integer throws once byte 19 is 0x80 or more. For
+            ' example, FB FF FF FF sums to 4294967291, above Int32.MaxValue, so every negative
+            ' reply lands in the catch.
+            rdv = RxHeader(16) + RxHeader(17) * 256.0 + RxHeader(18) * 65536.0 + RxHeader(19) * 16777216.0
+        Catch ex As Exception
+            Dim value As Long = RxHeader(16) + RxHeader(17) * 256.0 + RxHeader(18) * 65536.0 + RxHeader(19) * 16777216.0
+            ' 0xFFFFFFFB marks remote control as disabled; any other overflowing value still
+            ' returns -1 with the flag left False.
+            If value = &HFFFFFFFBL Then
+                RemoteDisabledError = True
+            End If
+            rdv = -1
+        End Try
+
+        Return rdv
+    End Function
+
+    Public Function GetVisible(CommandId As Int16) As Boolean
+        Return SendSxMsg(54, CommandId, 0, 0, 0) <> 0
+    End Function
+
+    Public Function SendSxValue(CommandId As Int16, ItemIndex As Integer, DataValue As Integer) As Integer
+        Return SendSxMsg(5, CommandId, ItemIndex, DataValue, 0)
+    End Function
+
+    Public Function GetItemText(CommandId As Int16, ItemIndex As Integer) As String
+        Return GetSxTextIndex(25, CommandId, ItemIndex)
+    End Function
+
+    Public Function GetSxItemCount(CommandId As Int16) As Integer
+        Return SendSxMsg(23, CommandId, 0, 0, 0)
+    End Function
+
+    Public Function GetSxColour(CommandId As Int16) As Integer
+        Return SendSxMsg(22, CommandId, 0, 0, 0)
+    End Function
+
+    Public Function GetSxValue(CommandId As Int16, ItemIndex As Integer) As Integer
+        Return SendSxMsg(21, CommandId, ItemIndex, 0, 0)
+    End Function
+
+    Public Function GetSxText(CommandId As Int16) As String
+        Return GetSxTextIndex(20, CommandId, 0)
+    End Function
+
+    Public Function GetSxTextIndex(CommandType As Short, CommandId As Int16, ItemIndex As Integer) As String
+        SendSxMsg(CommandType, CommandId, ItemIndex, 0, 0)
+        ' The reply header gives the length of the text that follows it on the stream.
+        Dim StringLength As Int16 = RxHeader(8) + (RxHeader(9) << 0)
+
+        If StringLength <> 0 Then
+            Dim StringBuf(StringLength + 1) As Byte
+            networkStream.Read(StringBuf, 0, StringLength)
+            StringBuf(StringLength) = 0
+            Return System.Text.ASCIIEncoding.Default.GetString(StringBuf)
+        End If
+        Return ""
+    End Function
+
+End Class
