@@ -257,7 +257,7 @@ Partial Public Class Form1
 
         '/*-----------------------------------------get SX LCD*-----------------------------------------------------------------*/
 
-        Dim SxLcd As Integer = 2
+        Dim SxLcd As Integer = 0
         AddMsg("Get the SX")
         sbLcd = New System.Text.StringBuilder(".\\SX_LCD.bmp")
         handlelcd(p, SxLcd, sbLcd)
