@@ -23,6 +23,7 @@ namespace TorroTix {
         public const byte MagicByte3 = 0xa5;
 
         public bool IsConnected = false;
+        public string TxtMsg = "";
 
         LoggerForm Lf;
         System.Net.Sockets.TcpClient Client;
@@ -185,7 +186,7 @@ namespace TorroTix {
                 // A single Read may return fewer than TxtLen bytes; only those are decoded.
                 int BytesToShow = ClientStream.Read(tmpTxt, 0, TxtLen);
                 if (BytesToShow > 0) {
-                    string s=System.Text.Encoding.UTF8.GetString(tmpTxt, 0, BytesToShow);
+                    TxtMsg=System.Text.Encoding.UTF8.GetString(tmpTxt, 0, BytesToShow);
                 }
             }
             return true;

@@ -1,4 +1,5 @@
 using System;
+using System.Collections.Generic;
 using System.Diagnostics;
 using System.IO;
 using System.Linq;
@@ -43,23 +44,35 @@ namespace CsharpTests {
         }
 
         /// <summary>
-        /// Runs action, closing the first modal message box it shows from a timer; returns that box's
-        /// caption and text, or null when none was shown.
+        /// Runs action while a timer answers the modal windows that it opens: a message box is
+        /// closed and its caption and text kept, any other modal form gets the next of steps.
+        /// Returns what the message boxes said.
         /// </summary>
-        public static string CloseMessageBox(Action action) {
-            string seen = null;
+        public static List<string> Answer(Action action, params Action<Form>[] steps) {
+            var said = new List<string>();
+            int next = 0;
             var timer = new Timer { Interval = 100 };
             timer.Tick += (s, e) => {
-                Form box = Application.OpenForms.Cast<Form>().FirstOrDefault(f => f.GetType().Name == "MessageBoxForm");
-                if (box == null) return;
-                timer.Stop();
-                seen = box.Text + ": " + box.GetType().GetField("msgbox_text", BindingFlags.Instance | BindingFlags.NonPublic).GetValue(box);
-                box.Close();
+                Form top = Application.OpenForms.Cast<Form>().LastOrDefault(f => f.Visible && f.Modal);
+                if (top == null) return;
+                if (top.GetType().Name == "MessageBoxForm") {
+                    said.Add(top.Text + ": " + top.GetType().GetField("msgbox_text", BindingFlags.Instance | BindingFlags.NonPublic).GetValue(top));
+                    top.Close();
+                } else if (next < steps.Length) {
+                    // Posted, so that a message box that the step opens is answered by later ticks.
+                    Action<Form> step = steps[next++];
+                    top.BeginInvoke(new Action(() => step(top)));
+                }
             };
             timer.Start();
             action();
             timer.Stop();
-            return seen;
+            return said;
+        }
+
+        /// <summary>Runs action and returns what the one message box that it shows said, or null.</summary>
+        public static string CloseMessageBox(Action action) {
+            return Answer(action).SingleOrDefault();
         }
     }
 }
