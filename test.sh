@@ -10,10 +10,13 @@ runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 count() { echo "$summary" | grep -o " $1=\"[0-9]*\"" | grep -o '[0-9]*'; }
 passed=0
 failed=0
+# 003 remembers its addresses in Mono's registry under HOME: the tests get one of their own.
+home=$(mktemp -d)
+trap 'rm -rf "$home"' EXIT
 for tests in tests/CsharpTests/bin/Debug/net48/CsharpTests.dll tests/VbTests/bin/Debug/net48/VbTests.dll; do
     dir=$(dirname "$tests")
     rm -f "$dir/results.xml"
-    (cd "$dir" && xvfb-run -a mono "$runner" "$(basename "$tests")" -parallel none -noshadow -xml results.xml)
+    (cd "$dir" && HOME="$home" xvfb-run -a mono "$runner" "$(basename "$tests")" -parallel none -noshadow -xml results.xml)
     if [ -f "$dir/results.xml" ]; then
         summary=$(grep -o '<assembly [^>]*' "$dir/results.xml")
         passed=$((passed + $(count passed)))

@@ -47,11 +47,11 @@ Public Class Form1
             Dim Keys() As String = RegRemoteIpSettings.GetValueNames()
             Duplicate = False
             i = 0
-            ' The first enumerated value name is taken as the selection index and skipped. Only
-            ' the later ones are compared as addresses.
+            ' The selection index is skipped by its name, which the registry may enumerate in any
+            ' place. Only the other values are compared as addresses.
             For Each Key In Keys
                 IpAddress = RegRemoteIpSettings.GetValue(Key)
-                If (i <> 0) And AddrStr = IpAddress Then
+                If Key <> SelIndexKey And AddrStr = IpAddress Then
                     Duplicate = True
                     Exit For
                 End If
@@ -69,16 +69,15 @@ Public Class Form1
         RegRemoteIpSettings = Registry.CurrentUser.OpenSubKey(RegistryStr, False)
         If Not RegRemoteIpSettings Is Nothing Then
             Dim AddrCount As Integer = RegRemoteIpSettings.ValueCount
-            Dim Keys() As String = RegRemoteIpSettings.GetValueNames()
-            i = 0
-            For Each Key In Keys
-                If i <> 0 Then
-                    IpAddress.Items.Add(RegRemoteIpSettings.GetValue(Key))
+            ' Addresses are listed in the order they were saved, AddrN by N, which stays below
+            ' ValueCount.
+            For i = 0 To AddrCount - 1
+                If Not RegRemoteIpSettings.GetValue("Addr" & i.ToString) Is Nothing Then
+                    IpAddress.Items.Add(RegRemoteIpSettings.GetValue("Addr" & i.ToString))
                 End If
-                i += 1
             Next
             ' The saved index is a position in the combo list. It is applied to the list rebuilt
-            ' above in registry enumeration order.
+            ' above in the order the addresses were saved.
             IpAddress.SelectedIndex = RegRemoteIpSettings.GetValue(SelIndexKey)
             RegRemoteIpSettings.Close()
         End If

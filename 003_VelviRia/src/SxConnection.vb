@@ -156,7 +156,7 @@ Public Class SxConnection
             Dim StringBuf(StringLength + 1) As Byte
             networkStream.Read(StringBuf, 0, StringLength)
             StringBuf(StringLength) = 0
-            Return System.Text.ASCIIEncoding.Default.GetString(StringBuf)
+            Return System.Text.ASCIIEncoding.Default.GetString(StringBuf, 0, StringLength)
         End If
         Return ""
     End Function

@@ -50,6 +50,8 @@ namespace Unit {
             }
             Load(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "unit.txt"));
             var listener = new TcpListener(IPAddress.Loopback, port);
+            // A unit started again on the same port must not wait for the old sockets to time out.
+            listener.Server.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, true);
             listener.Start();
             Console.WriteLine("unit listening on 127.0.0.1:{0}{1}", port, RemoteOff ? " (remote off)" : "");
             while (true) {

@@ -1,6 +1,4 @@
-Imports System.Diagnostics
 Imports System.IO
-Imports System.Linq
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Reflection
@@ -46,23 +44,45 @@ Public Module Ui
     End Function
 
     ''' <summary>
-    ''' Runs Action, closing the first modal message box it shows from a timer; returns that box's
-    ''' caption and text, or Nothing when none was shown.
+    ''' Runs Action while a timer answers the modal windows that it opens: a message box gets Reply
+    ''' and its caption and text are kept, any other modal form gets the next of Steps. Returns
+    ''' what the message boxes said.
     ''' </summary>
-    Public Function CloseMessageBox(Action As Action, Optional Answer As DialogResult = DialogResult.OK) As String
-        Dim Seen As String = Nothing
+    Public Function Answer(Action As Action, Reply As DialogResult, ParamArray Steps As Action(Of Form)()) As List(Of String)
+        Dim Said As New List(Of String)
+        Dim NextStep As Integer = 0
         Dim Timer As New Timer With {.Interval = 100}
         AddHandler Timer.Tick,
             Sub()
-                Dim Box As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(F) F.GetType().Name = "MessageBoxForm")
-                If Box Is Nothing Then Return
-                Timer.Stop()
-                Seen = Box.Text & ": " & CStr(Box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Box))
-                Box.DialogResult = Answer
+                Dim Top As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(F) F.Visible And F.Modal)
+                If Top Is Nothing Then Return
+                If Top.GetType().Name = "MessageBoxForm" Then
+                    Said.Add(Top.Text & ": " & CStr(Top.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Top)))
+                    Top.DialogResult = Reply
+                ElseIf NextStep < Steps.Length Then
+                    ' Posted, so that a message box that the step opens is answered by later ticks.
+                    Dim DoStep As Action(Of Form) = Steps(NextStep)
+                    NextStep += 1
+                    Top.BeginInvoke(Sub() DoStep(Top))
+                End If
             End Sub
         Timer.Start()
         Action()
         Timer.Stop()
-        Return Seen
+        Return Said
     End Function
+
+    ''' <summary>Runs Action and returns what the one message box that it shows said, or Nothing.</summary>
+    Public Function CloseMessageBox(Action As Action, Optional Reply As DialogResult = DialogResult.OK) As String
+        Return Answer(Action, Reply).SingleOrDefault()
+    End Function
+
+    ''' <summary>Lets the program's timers and events run until Done, for ten seconds at most.</summary>
+    Public Sub WaitFor(Done As Func(Of Boolean))
+        Dim Limit As Date = Date.Now.AddSeconds(10)
+        While Not Done() And Date.Now < Limit
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
 End Module
