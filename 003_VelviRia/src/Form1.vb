@@ -72,8 +72,9 @@ Public Class Form1
             ' Addresses are listed in the order they were saved, AddrN by N, which stays below
             ' ValueCount.
             For i = 0 To AddrCount - 1
-                If Not RegRemoteIpSettings.GetValue("Addr" & i.ToString) Is Nothing Then
-                    IpAddress.Items.Add(RegRemoteIpSettings.GetValue("Addr" & i.ToString))
+                Dim Addr As Object = RegRemoteIpSettings.GetValue("Addr" & i.ToString)
+                If Not Addr Is Nothing Then
+                    IpAddress.Items.Add(Addr)
                 End If
             Next
             ' The saved index is a position in the combo list. It is applied to the list rebuilt
