@@ -96,8 +96,7 @@ intptr_t SendMessage(intptr_t window, unsigned int msg, intptr_t wparam, intptr_
         return window;
     case HDM_GETITEM:
     case HDM_SETITEM:
-        fmt = format_of(window, wparam);
-        if (!window || !item || !fmt)
+        if (!window || !item || !(fmt = format_of(window, wparam)))
             return 0;
         if (item->mask & HDI_FORMAT) {
             if (msg == HDM_GETITEM)
