@@ -1,7 +1,8 @@
 // Stand-in for the video test instrument (the "unit"). The four programs talk to it over TCP with
 // the 20-byte message protocol of shared/DESIGN.md. It serves the state in unit.txt beside it, on
 // 127.0.0.1 only, port 2100 unless started with --port N; --remote-off answers every message as a
-// unit whose remote control is off.
+// unit whose remote control is off; --segment N sends each reply in pieces of N bytes, as a network
+// that splits it into segments.
 using System;
 using System.Collections.Generic;
 using System.Drawing;
@@ -41,12 +42,14 @@ namespace Unit {
 
         static readonly Dictionary<int, Setting> State = new Dictionary<int, Setting>();
         static bool RemoteOff;
+        static int Segment = int.MaxValue;
 
         static void Main(string[] args) {
             int port = 2100;
             for (int i = 0; i < args.Length; i++) {
                 if (args[i] == "--port") port = int.Parse(args[++i]);
                 else if (args[i] == "--remote-off") RemoteOff = true;
+                else if (args[i] == "--segment") Segment = int.Parse(args[++i]);
             }
             Load(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "unit.txt"));
             var listener = new TcpListener(IPAddress.Loopback, port);
@@ -110,6 +113,7 @@ namespace Unit {
 
         static void Serve(TcpClient client) {
             using (client) {
+                client.NoDelay = true;
                 NetworkStream stream = client.GetStream();
                 try {
                     while (true) {
@@ -126,7 +130,10 @@ namespace Unit {
                         lock (State) {
                             reply = RemoteOff ? Reply(false, ErrDisabled, null) : Answer(type, id, index, value, text);
                         }
-                        stream.Write(reply, 0, reply.Length);
+                        for (int at = 0; at < reply.Length; at += Segment) {
+                            if (at > 0) Thread.Sleep(5);
+                            stream.Write(reply, at, Math.Min(Segment, reply.Length - at));
+                        }
                     }
                 } catch (IOException) {
                 }
@@ -147,7 +154,8 @@ namespace Unit {
                     else s.Items[index].Text = text;
                     return Reply(true, 0, null);
                 case GetLcd:
-                    if (value != 0 && value != 2) return Reply(false, ErrIndex, null);
+                    // PhLcdTypes: 0 TX, 1 SX, 2 RX.
+                    if (value < 0 || value > 2) return Reply(false, ErrIndex, null);
                     byte[] bmp = Lcd(value);
                     return Reply(true, bmp.Length, bmp, false);
                 case GetText: case GetValue: case GetColour: case GetItemCount: case GetItemValue:
@@ -201,12 +209,12 @@ namespace Unit {
             return xml.Append("</MirobexEvents>\n</MirobexInfo>\n").ToString();
         }
 
-        // The LCD picture: its index and the input standard drawn on a plain background.
+        // The LCD picture: its index and the input standard drawn on a background of its own.
         static byte[] Lcd(int which) {
             using (var bitmap = new Bitmap(320, 240))
             using (Graphics g = Graphics.FromImage(bitmap))
             using (var font = new Font(FontFamily.GenericSansSerif, 14)) {
-                g.Clear(which == 0 ? Color.Navy : Color.DarkGreen);
+                g.Clear(new[] { Color.Navy, Color.DarkGreen, Color.Maroon }[which]);
                 g.DrawString("LCD " + which, font, Brushes.White, 10, 10);
                 g.DrawString(At(InputStandard).Text, font, Brushes.Yellow, 10, 40);
                 var bmp = new MemoryStream();

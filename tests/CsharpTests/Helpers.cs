@@ -14,10 +14,10 @@ namespace CsharpTests {
         public readonly int Port;
         readonly Process process;
 
-        public UnitProcess(bool remoteOff = false) {
+        public UnitProcess(bool remoteOff = false, int segment = 0) {
             Port = FreePort();
             string exe = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Unit.exe");
-            process = Process.Start(new ProcessStartInfo("mono", $"\"{exe}\" --port {Port}" + (remoteOff ? " --remote-off" : "")) {
+            process = Process.Start(new ProcessStartInfo("mono", $"\"{exe}\" --port {Port}" + (remoteOff ? " --remote-off" : "") + (segment > 0 ? $" --segment {segment}" : "")) {
                 UseShellExecute = false, RedirectStandardOutput = true
             });
             process.StandardOutput.ReadLine();   // "unit listening on ..." once it listens

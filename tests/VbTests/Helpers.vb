@@ -10,10 +10,10 @@ Public NotInheritable Class UnitProcess
     Public ReadOnly Port As Integer
     Private ReadOnly Unit As Process
 
-    Public Sub New(Optional RemoteOff As Boolean = False, Optional OnPort As Integer = 0)
+    Public Sub New(Optional RemoteOff As Boolean = False, Optional OnPort As Integer = 0, Optional Segment As Integer = 0)
         Port = If(OnPort = 0, FreePort(), OnPort)
         Dim Exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Unit.exe")
-        Dim Info As New ProcessStartInfo("mono", """" & Exe & """ --port " & Port & If(RemoteOff, " --remote-off", ""))
+        Dim Info As New ProcessStartInfo("mono", """" & Exe & """ --port " & Port & If(RemoteOff, " --remote-off", "") & If(Segment > 0, " --segment " & Segment, ""))
         Info.UseShellExecute = False
         Info.RedirectStandardOutput = True
         Unit = Process.Start(Info)
