@@ -26,6 +26,8 @@ Public Class SxConnection
         Try
             tcpClient.Connect(ClientAddr, 2100)
         Catch ex As Exception
+            LastError = ex.Message
+            tcpClient.Close()
             Connected = False
             Return False
         End Try
@@ -51,6 +53,19 @@ Public Class SxConnection
     Public Sub Close()
         tcpClient.Close()
         Connected = False
+    End Sub
+
+    ''' <summary>
+    ''' Reads Count bytes into Buffer, however many pieces they arrive in, or until the unit closes
+    ''' the connection.
+    ''' </summary>
+    Private Sub ReadAll(Buffer() As Byte, Count As Integer)
+        Dim Got As Integer = 0
+        Do While Got < Count
+            Dim Piece As Integer = networkStream.Read(Buffer, Got, Count - Got)
+            If Piece = 0 Then Exit Do
+            Got += Piece
+        Loop
     End Sub
 
     ''' <summary>
@@ -85,36 +100,24 @@ Public Class SxConnection
 
         networkStream.Write(TxHeader, 0, 20)
 
-        networkStream.Read(RxHeader, 0, 20)
-
-        If (RxHeader(0) <> &H12) Or (RxHeader(1) <> &HCB) Or (RxHeader(2) <> &H5A) Or (RxHeader(3) <> &HA5) Then
-            LastError = "Invalid MagicNo"
-        End If
+        ReadAll(RxHeader, 20)
 
         ' Reply bytes 4-5 hold the acknowledgement; 1 means NACK.
         Dim valueNack As Int16 = RxHeader(4) + RxHeader(5) * 256.0
-        If (valueNack = 1) Then
+        If (RxHeader(0) <> &H12) Or (RxHeader(1) <> &HCB) Or (RxHeader(2) <> &H5A) Or (RxHeader(3) <> &HA5) Then
+            LastError = "Invalid MagicNo"
+        ElseIf (valueNack = 1) Then
             LastError = "NACK"
         Else
             LastError = "None"
         End If
-        Dim rdv As Integer
-        Try
 
-
-            ' Converting this Double sum to Integer throws once byte 19 is 0x80 or more. For
-            ' example, FB FF FF FF sums to 4294967291, above Int32.MaxValue, so every negative
-            ' reply lands in the catch.
-            rdv = RxHeader(16) + RxHeader(17) * 256.0 + RxHeader(18) * 65536.0 + RxHeader(19) * 16777216.0
-        Catch ex As Exception
-            Dim value As Long = RxHeader(16) + RxHeader(17) * 256.0 + RxHeader(18) * 65536.0 + RxHeader(19) * 16777216.0
-            ' 0xFFFFFFFB marks remote control as disabled; any other overflowing value still
-            ' returns -1 with the flag left False.
-            If value = &HFFFFFFFBL Then
-                RemoteDisabledError = True
-            End If
-            rdv = -1
-        End Try
+        ' Bytes 16-19 are a little-endian Int32, so a negative reply keeps its value: FB FF FF FF
+        ' is -5, MSG_ERR_DISABLED, which marks remote control as disabled.
+        Dim rdv As Integer = BitConverter.ToInt32(RxHeader, 16)
+        If rdv = PhSxRemoteApi.ePhMsgError.MSG_ERR_DISABLED Then
+            RemoteDisabledError = True
+        End If
 
         Return rdv
     End Function
@@ -150,11 +153,11 @@ Public Class SxConnection
     Public Function GetSxTextIndex(CommandType As Short, CommandId As Int16, ItemIndex As Integer) As String
         SendSxMsg(CommandType, CommandId, ItemIndex, 0, 0)
         ' The reply header gives the length of the text that follows it on the stream.
-        Dim StringLength As Int16 = RxHeader(8) + (RxHeader(9) << 0)
+        Dim StringLength As Integer = RxHeader(8) + RxHeader(9) * 256
 
         If StringLength <> 0 Then
             Dim StringBuf(StringLength + 1) As Byte
-            networkStream.Read(StringBuf, 0, StringLength)
+            ReadAll(StringBuf, StringLength)
             StringBuf(StringLength) = 0
             Return System.Text.ASCIIEncoding.Default.GetString(StringBuf, 0, StringLength)
         End If
