@@ -462,6 +462,8 @@ Public Class Form1
 
         EventBox.Items.Clear()
         Total_Events.Text = Events.ToString
+        ' Off while loading, so that a click during DoEvents starts no second load.
+        LoadLogBtn.Enabled = False
 
         ' Indices run 0 through Events inclusive, which is Events + 1 reads. Blank texts are not
         ' listed.
@@ -471,9 +473,11 @@ Public Class Form1
                 EventBox.Items.Add(Str)
             End If
             ' Keeps the window painting during a long load. Timer ticks can also run UpdateValues
-            ' between reads.
+            ' between reads, and a disconnect there ends the load.
             Application.DoEvents()
+            If Connect.Enabled Then Exit For
         Next
+        LoadLogBtn.Enabled = Not Connect.Enabled
     End Sub
 
     Private Sub Event_Group_Box_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Event_Group_Box.Enter
