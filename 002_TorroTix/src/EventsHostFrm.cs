@@ -71,6 +71,8 @@ namespace TorroTix {
                     this.Visible = false;
                 }
             } catch {
+                // The failed client's socket is released; the next click makes a new one.
+                Client.Close();
                 System.Console.WriteLine("Fail to connect");
                 MessageBox.Show("Failed to connect-check remote is enabled on unit", "Network Error");
             }
@@ -111,9 +113,9 @@ namespace TorroTix {
             byte[] InBuff = new byte[20];
             int NumBytesInMsg=0;
             try {
-                // One Read may return fewer than 20 bytes; the unfilled bytes stay 0 and are
-                // checked and decoded as such.
-                NumBytesInMsg = ClientStream.Read(InBuff, 0, 20);
+                // The reply may arrive in pieces; fewer than 20 bytes come only when the unit
+                // closes the connection, and the unfilled bytes stay 0.
+                NumBytesInMsg = ReadFully(ClientStream, InBuff, 20);
             } catch {
                 System.Console.WriteLine("Bad Read");
                 return false;
@@ -169,7 +171,7 @@ namespace TorroTix {
             ClientStream.Write(BytesToSend, 0, 20);
             byte[] InBuff = new byte[20];
             try {
-                ClientStream.Read(InBuff, 0, 20);
+                ReadFully(ClientStream, InBuff, 20);
             } catch {
                 System.Console.WriteLine("Bad Read");
                 return false;
@@ -183,13 +185,27 @@ namespace TorroTix {
             int TxtLen = (InBuff[8] & 0xFF) + ((InBuff[9] & 0xFF) << 8);
             if (TxtLen > 0) {
                 byte[] tmpTxt = new byte[TxtLen];
-                // A single Read may return fewer than TxtLen bytes; only those are decoded.
-                int BytesToShow = ClientStream.Read(tmpTxt, 0, TxtLen);
+                // The text may arrive in pieces; all that came before the unit closed the
+                // connection is decoded.
+                int BytesToShow = ReadFully(ClientStream, tmpTxt, TxtLen);
                 if (BytesToShow > 0) {
                     TxtMsg=System.Text.Encoding.UTF8.GetString(tmpTxt, 0, BytesToShow);
                 }
             }
             return true;
+        }
+        /// <summary>
+        /// Reads Count bytes into Buff, however many pieces they arrive in; returns how many came
+        /// before the stream ended.
+        /// </summary>
+        static int ReadFully(Stream ClientStream, byte[] Buff, int Count) {
+            int Got = 0;
+            while (Got < Count) {
+                int Piece = ClientStream.Read(Buff, Got, Count - Got);
+                if (Piece == 0) break;
+                Got += Piece;
+            }
+            return Got;
         }
         public void CloseConnection() {
             // Client is null until ConnectBtn_Click has run once, so call this only after that.

@@ -46,6 +46,16 @@ namespace CsharpTests {
         }
 
         [Fact]
+        public void EventsWhoseRepliesArriveInPiecesAreListedWhole() {
+            using (var unit = new UnitProcess(segment: 7))
+            using (LoggerForm logger = LoggerWithEvents(unit)) {
+                ListView list = Ui.Get<ListView>(logger, "EventList");
+                Assert.Equal(new[] { "154", "155", "156" }, Column(list, 0));
+                Assert.Equal("Loss of input", list.Items[2].SubItems[5].Text);
+            }
+        }
+
+        [Fact]
         public void ConnectFailureSaysSoCancelClosesAndTheHostComesBackAtTheNextStart() {
             var random = new Random();
             string host = "127.0." + random.Next(1, 255) + "." + random.Next(1, 255);
