@@ -135,8 +135,14 @@ namespace CsharpRemoteDllTestApp
             // at the end lowers it again.
             IntPtr Handle = LoadLibrary(DllPath);
             IntPtr OpenPtr = GetProcAddress(Handle, "OpenConnection");
-            // GetProcAddress returns IntPtr.Zero for an unknown export, and
-            // GetDelegateForFunctionPointer throws on a zero pointer.
+            // GetProcAddress returns IntPtr.Zero for an unknown export or a library that did not
+            // load, and GetDelegateForFunctionPointer would throw on a zero pointer.
+            if (OpenPtr == IntPtr.Zero)
+            {
+                MessageBox.Show("Can't load " + DllPath, "Error");
+                FreeLibrary(Handle);
+                return;
+            }
             OpenConnection OpenUnit = (OpenConnection)Marshal.GetDelegateForFunctionPointer(OpenPtr, typeof(OpenConnection));
             IntPtr SxCnt = OpenUnit(IpAddress, IpPort);
 
@@ -149,6 +155,9 @@ namespace CsharpRemoteDllTestApp
             if (Status == 1)
             {
                 MessageBox.Show("Check ip, port", "Error");
+                // The connection and the library are released here too, as at the end.
+                ((CloseConnection)Marshal.GetDelegateForFunctionPointer(GetProcAddress(Handle, "CloseConnection"), typeof(CloseConnection)))(SxCnt);
+                FreeLibrary(Handle);
                 return;
             }
 
@@ -226,13 +235,13 @@ namespace CsharpRemoteDllTestApp
             GetLCD GetVc = (GetLCD)Marshal.GetDelegateForFunctionPointer(OpenPtr, typeof(GetLCD));
             const int DisplayHdmi              = 2;
             StringBuilder Path = new StringBuilder(".\\HDMI.bmp");
-            // The library writes the bitmap itself to the given path. Display 2 is HDMI and 0 is
-            // SX, the same indices the new sequence uses.
+            // The library writes the bitmap itself to the given path. Display 2 is HDMI
+            // (PH_RX_LCD) and 1 is SX (PH_SX_LCD), the same indices the new sequence uses.
             GetVc(SxCnt, DisplayHdmi, Path);
             AddMsg("Done:- Got RX Hdmi lcd");
 
             AddMsg("Get SX lcd");
-            const int DisplaySx = 0;
+            const int DisplaySx = 1;
             Path = new StringBuilder(".\\SX_LCD.bmp");
             GetVc(SxCnt, DisplaySx, Path);
             AddMsg("Done:- Got SX lcd");
@@ -382,7 +391,7 @@ namespace CsharpRemoteDllTestApp
             }
 
             const Int32 HDMI = 2;
-            const Int32 SX = 0;
+            const Int32 SX = 1;
             StringBuilder TextPath = new StringBuilder("");
             // One 100,000,000-byte buffer is shared by both captures. The length passed to each
             // call must equal the array size.
@@ -390,12 +399,16 @@ namespace CsharpRemoteDllTestApp
             AddMsg("Get HDMI LCD");
             Status = PhSendMsg(IpAddress, IpPort, ImageCommand, 0, 0, HDMI, TextPath, ReturnImageArray, ref ReturnValue, 100000000);
 
-            FileStream HDMI_bmp_file = new FileStream("HDMI.bmp", FileMode.Create, FileAccess.Write);
+            // Only a capture that succeeded (Status 1) set ReturnValue, so only that one is written.
+            if (Status == 1)
+            {
+                FileStream HDMI_bmp_file = new FileStream("HDMI.bmp", FileMode.Create, FileAccess.Write);
 
-            // ReturnValue holds the bitmap byte count, and only that prefix is written. Write
-            // throws if the count is negative or larger than the array.
-            HDMI_bmp_file.Write(ReturnImageArray, 0, ReturnValue);
-            HDMI_bmp_file.Close();
+                // ReturnValue holds the bitmap byte count, and only that prefix is written. Write
+                // throws if the count is negative or larger than the array.
+                HDMI_bmp_file.Write(ReturnImageArray, 0, ReturnValue);
+                HDMI_bmp_file.Close();
+            }
 
             AddMsg("Got HDMI LCD bitmap Length");
             AddMsg(ReturnValue);
@@ -405,10 +418,13 @@ namespace CsharpRemoteDllTestApp
             // to the SX file.
             Status = PhSendMsg(IpAddress, IpPort, ImageCommand, 0, 0, SX, TextPath, ReturnImageArray, ref ReturnValue, 100000000);
 
-            FileStream SX_LCD_bmp_file = new FileStream("SX_LCD.bmp", FileMode.Create, FileAccess.Write);
+            if (Status == 1)
+            {
+                FileStream SX_LCD_bmp_file = new FileStream("SX_LCD.bmp", FileMode.Create, FileAccess.Write);
 
-            SX_LCD_bmp_file.Write(ReturnImageArray, 0, ReturnValue);
-            SX_LCD_bmp_file.Close();
+                SX_LCD_bmp_file.Write(ReturnImageArray, 0, ReturnValue);
+                SX_LCD_bmp_file.Close();
+            }
 
             AddMsg("Got SX LCD bitmap Length");
             AddMsg(ReturnValue);

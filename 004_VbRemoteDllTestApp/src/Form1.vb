@@ -112,6 +112,12 @@ Partial Public Class Form1
         ' A relative path resolves against the current directory, not the executable's folder.
         pDLL = LoadLibrary(DllPath)
         Dim pObjAddr As IntPtr = GetProcAddress(pDLL, "OpenConnection")
+        ' Zero when the library or its export is missing, and there is nothing to call.
+        If pObjAddr = IntPtr.Zero Then
+            MessageBox.Show("Can't load " & DllPath, "Error")
+            FreeLibrary(pDLL)
+            Exit Sub
+        End If
 
         Dim handle As OpenConnection = DirectCast(Marshal.GetDelegateForFunctionPointer(pObjAddr, GetType(OpenConnection)), OpenConnection)
         Dim newIpAdd As System.Text.StringBuilder = New System.Text.StringBuilder(IpBox.Text)
@@ -145,6 +151,10 @@ Partial Public Class Form1
         ' instead.
         If (rv = 1) Then
             MessageBox.Show("Check ip, port", "Error")
+            ' The connection and the library are released here too, as at the end.
+            Dim handleCloseOnError As CloseConnection = DirectCast(Marshal.GetDelegateForFunctionPointer(GetProcAddress(pDLL, "CloseConnection"), GetType(CloseConnection)), CloseConnection)
+            handleCloseOnError(p)
+            FreeLibrary(pDLL)
             Exit Sub
         End If
 
@@ -257,7 +267,7 @@ Partial Public Class Form1
 
         '/*-----------------------------------------get SX LCD*-----------------------------------------------------------------*/
 
-        Dim SxLcd As Integer = 0
+        Dim SxLcd As Integer = 1
         AddMsg("Get the SX")
         sbLcd = New System.Text.StringBuilder(".\\SX_LCD.bmp")
         handlelcd(p, SxLcd, sbLcd)
@@ -461,21 +471,26 @@ Partial Public Class Form1
         ' For LCD captures the LCD selector goes in DataValue with CommandId 0, and sd receives
         ' the byte count that is then written to the file.
         ReturnValue = PhSendMsg(IpAd, NewIpPort, getSxLcdCmdId, 0, 0, RxHdmlcd, RxHdmlcdInp, RxHdlcdArr, sd, CUInt(RxHdlcdArr.Length))
-        objfilestream = New FileStream("HDMI.bmp", FileMode.OpenOrCreate, FileAccess.Write)
-        ' Write throws if sd is negative or larger than the buffer. A relative file name resolves
-        ' against the current directory.
-        objfilestream.Write(RxHdlcdArr, 0, sd)
-        ' The stream is closed before objfilestream is reassigned for the next file.
-        objfilestream.Close()
+        ' Only a capture that succeeded (1) set sd, so only that one is written.
+        If ReturnValue = 1 Then
+            objfilestream = New FileStream("HDMI.bmp", FileMode.Create, FileAccess.Write)
+            ' Write throws if sd is negative or larger than the buffer. A relative file name
+            ' resolves against the current directory.
+            objfilestream.Write(RxHdlcdArr, 0, sd)
+            ' The stream is closed before objfilestream is reassigned for the next file.
+            objfilestream.Close()
+        End If
 
         '/*-----------------------------------------get SX LCD*-----------------------------------------------------------------*/
 
-        Dim SxLcd As Integer = 0
+        Dim SxLcd As Integer = 1
         AddMsg("Get SX LCD")
         ReturnValue = PhSendMsg(IpAd, NewIpPort, getSxLcdCmdId, 0, 0, SxLcd, RxHdmlcdInp, RxHdlcdArr, sd, CUInt(RxHdlcdArr.Length))
-        objfilestream = New FileStream("SX_LCD.bmp", FileMode.OpenOrCreate, FileAccess.Write)
-        objfilestream.Write(RxHdlcdArr, 0, sd)
-        objfilestream.Close()
+        If ReturnValue = 1 Then
+            objfilestream = New FileStream("SX_LCD.bmp", FileMode.Create, FileAccess.Write)
+            objfilestream.Write(RxHdlcdArr, 0, sd)
+            objfilestream.Close()
+        End If
         AddMsg("Return status")
         AddMsg(ReturnValue)
 

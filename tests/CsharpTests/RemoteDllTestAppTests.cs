@@ -1,6 +1,8 @@
 using System;
 using System.Drawing;
 using System.IO;
+using System.Linq;
+using System.Text;
 using System.Windows.Forms;
 using CsharpRemoteDllTestApp;
 using Xunit;
@@ -27,13 +29,20 @@ namespace CsharpTests {
             }
         }
 
-        static void AssertTwoLcdBitmaps() {
-            using (var hdmi = new Bitmap("HDMI.bmp"))
+        /// <summary>HDMI.bmp and SX_LCD.bmp hold the unit's RX LCD (PH_RX_LCD, 2) and SX LCD (PH_SX_LCD, 1).</summary>
+        static void AssertTwoLcdBitmaps(int port) {
+            Assert.Equal(UnitLcd(port, 2), File.ReadAllBytes("HDMI.bmp"));
+            Assert.Equal(UnitLcd(port, 1), File.ReadAllBytes("SX_LCD.bmp"));
             using (var sx = new Bitmap("SX_LCD.bmp")) {
-                Assert.Equal(320, hdmi.Width);
                 Assert.Equal(320, sx.Width);
-                Assert.NotEqual(hdmi.GetPixel(1, 1), sx.GetPixel(1, 1));
             }
+        }
+
+        static byte[] UnitLcd(int port, int which) {
+            var bitmap = new byte[10000000];
+            int count = 0;
+            Assert.Equal(1, Form1.PhSendMsg(new StringBuilder("127.0.0.1"), (uint)port, 56, 0, 0, which, new StringBuilder(""), bitmap, ref count, (uint)bitmap.Length));
+            return bitmap.Take(count).ToArray();
         }
 
         [Fact]
@@ -48,7 +57,7 @@ namespace CsharpTests {
                 Assert.Contains("COM_GEN1_PATTERN_SEL\n8\n", log);
                 Assert.Contains("item number 5\n5\n", log);
                 Assert.Contains("Done:- Got SX lcd", log);
-                AssertTwoLcdBitmaps();
+                AssertTwoLcdBitmaps(unit.Port);
             }
         }
 
@@ -61,7 +70,7 @@ namespace CsharpTests {
                 Assert.Contains("RX Input 1 std=\n720p59.94 SMPTE 296M\n", log);
                 Assert.Contains("Start Printing Log Strings\nI 03:02:43 05-08-2015 SDI2 Input standard changed\n", log);
                 Assert.Contains("Print RX Generator Frame Rate Array\n25\n30\n50\n60\nDone", log);
-                AssertTwoLcdBitmaps();
+                AssertTwoLcdBitmaps(unit.Port);
             }
         }
 

@@ -21,13 +21,21 @@ Public Class VbRemoteDllTestAppTests
         End Using
     End Function
 
-    Private Shared Sub AssertTwoLcdBitmaps()
-        Using Hdmi As New Bitmap("HDMI.bmp"), Sx As New Bitmap("SX_LCD.bmp")
-            Assert.Equal(320, Hdmi.Width)
+    ''' <summary>HDMI.bmp and SX_LCD.bmp hold the unit's RX LCD (PH_RX_LCD, 2) and SX LCD (PH_SX_LCD, 1).</summary>
+    Private Shared Sub AssertTwoLcdBitmaps(Port As Integer)
+        Assert.Equal(UnitLcd(Port, 2), File.ReadAllBytes("HDMI.bmp"))
+        Assert.Equal(UnitLcd(Port, 1), File.ReadAllBytes("SX_LCD.bmp"))
+        Using Sx As New Bitmap("SX_LCD.bmp")
             Assert.Equal(320, Sx.Width)
-            Assert.NotEqual(Hdmi.GetPixel(1, 1), Sx.GetPixel(1, 1))
         End Using
     End Sub
+
+    Private Shared Function UnitLcd(Port As Integer, Which As Integer) As Byte()
+        Dim Bitmap(10000000) As Byte
+        Dim Count As Integer
+        Assert.Equal(1, Form1.PhSendMsg(New Text.StringBuilder("127.0.0.1"), CUInt(Port), 56, 0, 0, Which, New Text.StringBuilder(""), Bitmap, Count, CUInt(Bitmap.Length)))
+        Return Bitmap.Take(Count).ToArray()
+    End Function
 
     <Fact>
     Public Sub RunOldDllLogsTheUnitsValuesAndWritesBothLcds()
@@ -40,7 +48,7 @@ Public Class VbRemoteDllTestAppTests
             Assert.Contains("item number 5" & vbLf & "75% Bars" & vbLf, Log)
             Assert.Contains("COM_GEN1_PATTERN_SEL" & vbLf & "8" & vbLf, Log)
             Assert.Contains("Done:- Got the SX LCD", Log)
-            AssertTwoLcdBitmaps()
+            AssertTwoLcdBitmaps(Unit.Port)
         End Using
     End Sub
 
@@ -53,7 +61,7 @@ Public Class VbRemoteDllTestAppTests
             Assert.Contains("RX Input 1 std=" & vbLf & "720p59.94 SMPTE 296M" & vbLf, Log)
             Assert.Contains("Start printing Log Strings" & vbLf & "I 03:02:43 05-08-2015 SDI2 Input standard changed" & vbLf, Log)
             Assert.Contains("Printing Generator frame rate array" & vbLf & "25" & vbLf & "30" & vbLf & "50" & vbLf & "60" & vbLf, Log)
-            AssertTwoLcdBitmaps()
+            AssertTwoLcdBitmaps(Unit.Port)
         End Using
     End Sub
 
