@@ -74,10 +74,10 @@ Public Class SxConnection
     ''' </summary>
     Private Function SendSxMsg(CommandType As Int16, CommandId As Int16, ItemIndex As Integer, DataValue As Integer, StringLength As Int16) As Integer
 
-        TxHeader(0) = &H12
-        TxHeader(1) = &HCB
-        TxHeader(2) = &H5A
-        TxHeader(3) = &HA5
+        TxHeader(0) = PhSxRemoteApi.MagicByte0
+        TxHeader(1) = PhSxRemoteApi.MagicByte1
+        TxHeader(2) = PhSxRemoteApi.MagicByte2
+        TxHeader(3) = PhSxRemoteApi.MagicByte3
 
         ' Fields are little-endian; bytes 10 and 11 are never set and stay zero.
         TxHeader(4) = CommandType And &HFF
@@ -103,10 +103,10 @@ Public Class SxConnection
         ReadAll(RxHeader, 20)
 
         ' Reply bytes 4-5 hold the acknowledgement; 1 means NACK.
-        Dim valueNack As Int16 = RxHeader(4) + RxHeader(5) * 256.0
-        If (RxHeader(0) <> &H12) Or (RxHeader(1) <> &HCB) Or (RxHeader(2) <> &H5A) Or (RxHeader(3) <> &HA5) Then
+        Dim valueNack As Int16 = RxHeader(4) + RxHeader(5) * 256
+        If (RxHeader(0) <> PhSxRemoteApi.MagicByte0) Or (RxHeader(1) <> PhSxRemoteApi.MagicByte1) Or (RxHeader(2) <> PhSxRemoteApi.MagicByte2) Or (RxHeader(3) <> PhSxRemoteApi.MagicByte3) Then
             LastError = "Invalid MagicNo"
-        ElseIf (valueNack = 1) Then
+        ElseIf (valueNack = PhSxRemoteApi.ePhCommandType.MSG_NACK) Then
             LastError = "NACK"
         Else
             LastError = "None"
@@ -114,40 +114,40 @@ Public Class SxConnection
 
         ' Bytes 16-19 are a little-endian Int32, so a negative reply keeps its value: FB FF FF FF
         ' is -5, MSG_ERR_DISABLED, which marks remote control as disabled.
-        Dim rdv As Integer = BitConverter.ToInt32(RxHeader, 16)
-        If rdv = PhSxRemoteApi.ePhMsgError.MSG_ERR_DISABLED Then
+        Dim ReplyValue As Integer = BitConverter.ToInt32(RxHeader, 16)
+        If ReplyValue = PhSxRemoteApi.ePhMsgError.MSG_ERR_DISABLED Then
             RemoteDisabledError = True
         End If
 
-        Return rdv
+        Return ReplyValue
     End Function
 
     Public Function GetVisible(CommandId As Int16) As Boolean
-        Return SendSxMsg(54, CommandId, 0, 0, 0) <> 0
+        Return SendSxMsg(PhSxRemoteApi.ePhCommandType.MSG_GET_VISIBLE, CommandId, 0, 0, 0) <> 0
     End Function
 
     Public Function SendSxValue(CommandId As Int16, ItemIndex As Integer, DataValue As Integer) As Integer
-        Return SendSxMsg(5, CommandId, ItemIndex, DataValue, 0)
+        Return SendSxMsg(PhSxRemoteApi.ePhCommandType.MSG_SET_VALUE, CommandId, ItemIndex, DataValue, 0)
     End Function
 
     Public Function GetItemText(CommandId As Int16, ItemIndex As Integer) As String
-        Return GetSxTextIndex(25, CommandId, ItemIndex)
+        Return GetSxTextIndex(PhSxRemoteApi.ePhCommandType.MSG_GET_ITEM_TEXT, CommandId, ItemIndex)
     End Function
 
     Public Function GetSxItemCount(CommandId As Int16) As Integer
-        Return SendSxMsg(23, CommandId, 0, 0, 0)
+        Return SendSxMsg(PhSxRemoteApi.ePhCommandType.MSG_GET_ITEM_COUNT, CommandId, 0, 0, 0)
     End Function
 
     Public Function GetSxColour(CommandId As Int16) As Integer
-        Return SendSxMsg(22, CommandId, 0, 0, 0)
+        Return SendSxMsg(PhSxRemoteApi.ePhCommandType.MSG_GET_COLOUR, CommandId, 0, 0, 0)
     End Function
 
     Public Function GetSxValue(CommandId As Int16, ItemIndex As Integer) As Integer
-        Return SendSxMsg(21, CommandId, ItemIndex, 0, 0)
+        Return SendSxMsg(PhSxRemoteApi.ePhCommandType.MSG_GET_VALUE, CommandId, ItemIndex, 0, 0)
     End Function
 
     Public Function GetSxText(CommandId As Int16) As String
-        Return GetSxTextIndex(20, CommandId, 0)
+        Return GetSxTextIndex(PhSxRemoteApi.ePhCommandType.MSG_GET_TEXT, CommandId, 0)
     End Function
 
     Public Function GetSxTextIndex(CommandType As Short, CommandId As Int16, ItemIndex As Integer) As String
@@ -159,7 +159,7 @@ Public Class SxConnection
             Dim StringBuf(StringLength + 1) As Byte
             ReadAll(StringBuf, StringLength)
             StringBuf(StringLength) = 0
-            Return System.Text.ASCIIEncoding.Default.GetString(StringBuf, 0, StringLength)
+            Return System.Text.Encoding.Default.GetString(StringBuf, 0, StringLength)
         End If
         Return ""
     End Function
