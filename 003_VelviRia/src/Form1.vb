@@ -28,7 +28,6 @@ Public Class Form1
     Dim SxUnit As New SxConnection
 
     Private Sub SaveRemoteIpAddr(ByVal AddrStr As String, Selindex As Integer)
-        Dim i As Integer
         Dim IpAddress As String
         Dim Duplicate As Boolean
         Dim AddrCount As Integer
@@ -46,7 +45,6 @@ Public Class Form1
             AddrCount = RegRemoteIpSettings.ValueCount
             Dim Keys() As String = RegRemoteIpSettings.GetValueNames()
             Duplicate = False
-            i = 0
             ' The selection index is skipped by its name, which the registry may enumerate in any
             ' place. Only the other values are compared as addresses.
             For Each Key In Keys
@@ -55,7 +53,6 @@ Public Class Form1
                     Duplicate = True
                     Exit For
                 End If
-                i += 1
             Next
             If Not Duplicate Then
                 RegRemoteIpSettings.SetValue("Addr" & AddrCount.ToString, AddrStr)
@@ -84,7 +81,7 @@ Public Class Form1
         End If
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Connect.Click
+    Private Sub Connect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Connect.Click
         Dim Res As Boolean
         ' Trimmed so the stored and matched addresses carry no surrounding spaces.
         Dim IpStr As String = IpAddress.Text.Trim
@@ -106,7 +103,7 @@ Public Class Form1
         End If
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Disconnect.Click
+    Private Sub Disconnect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Disconnect.Click
         SxUnit.Close()
         ' Connect is re-enabled before SetEventSetting(False). The ItemCheck events raised by
         ' clearing the boxes then see a disconnected state and send nothing to the unit.
@@ -211,15 +208,15 @@ Public Class Form1
     End Sub
 
     Private Sub UpdateValues()
-        Dim VideoStatus As Boolean
-        Dim EventsEnabled As Boolean
-        Dim CrcFfVisibility As Boolean
-        Dim AncVisibility As Boolean
-        Dim EDHApVisibility As Boolean
-        Dim JitterErrVisibility As Boolean
-        Dim EyeErrIMeasVisibility As Boolean
-        Dim EyeErrVMeasVisibility As Boolean
-        Dim EyeMeasVisibility As Boolean
+        Dim EdhCrcEnabled As Boolean
+        Dim InputStatusEnabled As Boolean
+        Dim EyeAmplitudeErrVisibility As Boolean
+        Dim EyeDiffErrVisibility As Boolean
+        Dim EyeOvershootErrVisibility As Boolean
+        Dim EyeUndershootErrVisibility As Boolean
+        Dim EyeFallErrVisibility As Boolean
+        Dim EyeRiseErrVisibility As Boolean
+        Dim Jitter2ModeVisibility As Boolean
         Dim Jitter1ErrVisibility As Boolean
         Dim Jitter2ErrVisibility As Boolean
         Dim LoggingEnabled As Boolean
@@ -233,33 +230,33 @@ Public Class Form1
         Dim Jitter1Colour As Integer
         Dim Jitter2Colour As Integer
         Dim Events As Integer
-        Dim ShootClrVal As Integer
-        Dim UnderShootStr As String
-        Dim ItemClrVal As Integer
-        Dim Jitter2ClrVal As Integer
+        Dim OverShootVal As Integer
+        Dim UnderShootVal As Integer
+        Dim Jitter1Val As Integer
+        Dim Jitter2Val As Integer
         ' Set while polling so that a timer tick arriving during DoEvents or the message box skips
         ' UpdateValues.
         Updating = True
 
-        InputStandardLongName.Text = SxUnit.GetSxText(565)
-        Eye_Ampltiude.Text = SxUnit.GetSxValue(204, 0).ToString
-        Eye_Rise.Text = SxUnit.GetSxValue(205, 0).ToString
-        Eye_Fall.Text = SxUnit.GetSxValue(202, 0).ToString
-        Eye_Diff.Text = SxUnit.GetSxValue(203, 0).ToString
-        ShootClrVal = SxUnit.GetSxValue(206, 0)
+        InputStandardLongName.Text = SxUnit.GetSxText(PhSxApi.COM_ANLYS_INP1_LONG_STD)
+        Eye_Ampltiude.Text = SxUnit.GetSxValue(PhSxApi.COM_EYE_AMPLITUDE, 0).ToString
+        Eye_Rise.Text = SxUnit.GetSxValue(PhSxApi.COM_EYE_RISE_TIME, 0).ToString
+        Eye_Fall.Text = SxUnit.GetSxValue(PhSxApi.COM_EYE_FALL_TIME, 0).ToString
+        Eye_Diff.Text = SxUnit.GetSxValue(PhSxApi.COM_EYE_DIFF_TIME, 0).ToString
+        OverShootVal = SxUnit.GetSxValue(PhSxApi.COM_EYE_OVERSHOOT_TOP, 0)
         ' The unit reports overshoot in tenths, so 123 shows as "12.3".
-        Eye_Overshoot.Text = (ShootClrVal / 10.0).ToString("0.0")
-        ' Held as text, then converted back to a number by the division. 45 shows as "4.5".
-        UnderShootStr = SxUnit.GetSxValue(207, 0)
-        Eye_Undershoot.Text = (UnderShootStr / 10.0).ToString("0.0")
-        Eye_Cable_Length.Text = SxUnit.GetSxValue(209, 0).ToString
-        EyeAmpColour = SxUnit.GetSxColour(204)
-        EyeRiseColour = SxUnit.GetSxColour(205)
-        EyeFallColour = SxUnit.GetSxColour(202)
-        EyeDiffColour = SxUnit.GetSxColour(203)
-        EyeOverShootColour = SxUnit.GetSxColour(206)
-        EyeUnderShootColour = SxUnit.GetSxColour(207)
-        EyeCableLenColour = SxUnit.GetSxColour(209)
+        Eye_Overshoot.Text = (OverShootVal / 10.0).ToString("0.0")
+        ' Also in tenths: 45 shows as "4.5".
+        UnderShootVal = SxUnit.GetSxValue(PhSxApi.COM_EYE_OVERSHOOT_BOT, 0)
+        Eye_Undershoot.Text = (UnderShootVal / 10.0).ToString("0.0")
+        Eye_Cable_Length.Text = SxUnit.GetSxValue(PhSxApi.COM_EYE_CABLE_LENGTH, 0).ToString
+        EyeAmpColour = SxUnit.GetSxColour(PhSxApi.COM_EYE_AMPLITUDE)
+        EyeRiseColour = SxUnit.GetSxColour(PhSxApi.COM_EYE_RISE_TIME)
+        EyeFallColour = SxUnit.GetSxColour(PhSxApi.COM_EYE_FALL_TIME)
+        EyeDiffColour = SxUnit.GetSxColour(PhSxApi.COM_EYE_DIFF_TIME)
+        EyeOverShootColour = SxUnit.GetSxColour(PhSxApi.COM_EYE_OVERSHOOT_TOP)
+        EyeUnderShootColour = SxUnit.GetSxColour(PhSxApi.COM_EYE_OVERSHOOT_BOT)
+        EyeCableLenColour = SxUnit.GetSxColour(PhSxApi.COM_EYE_CABLE_LENGTH)
 
         SetCol(Eye_Ampltiude, EyeAmpColour)
         SetCol(Eye_Rise, EyeRiseColour)
@@ -269,65 +266,65 @@ Public Class Form1
         SetCol(Eye_Undershoot, EyeUnderShootColour)
         SetCol(Eye_Cable_Length, EyeCableLenColour)
 
-        EDH_AP.Text = SxUnit.GetSxValue(421, 0)
-        EDH_FF.Text = SxUnit.GetSxValue(420, 0)
-        ANC.Text = SxUnit.GetSxValue(422, 0)
+        EDH_AP.Text = SxUnit.GetSxValue(PhSxApi.COM_STATUS_CRC_Y_ERRORS, 0)
+        EDH_FF.Text = SxUnit.GetSxValue(PhSxApi.COM_STATUS_CRC_CRCB_ERRORS, 0)
+        ANC.Text = SxUnit.GetSxValue(PhSxApi.COM_STATUS_ANC_ERRORS, 0)
 
-        Jitter1_Filter.Text = SxUnit.GetSxText(629)
-        ItemClrVal = SxUnit.GetSxValue(626, 0)
+        Jitter1_Filter.Text = SxUnit.GetSxText(PhSxApi.COM_JITTER_FILTER_1_VALUE)
+        Jitter1Val = SxUnit.GetSxValue(PhSxApi.COM_JITTER_1_LEVEL, 0)
         ' -1 means no reading, and the label keeps its previous text. Otherwise the value is in
         ' hundredths, so 37 shows as "0.37".
-        If ItemClrVal <> -1 Then
-            Jitter1_Level.Text = (ItemClrVal / 100.0).ToString("0.00")
+        If Jitter1Val <> -1 Then
+            Jitter1_Level.Text = (Jitter1Val / 100.0).ToString("0.00")
         End If
-        Jitter1Colour = SxUnit.GetSxColour(626)
+        Jitter1Colour = SxUnit.GetSxColour(PhSxApi.COM_JITTER_1_LEVEL)
         SetCol(Jitter1_Level, Jitter1Colour)
 
 
-        ' Jitter-2 is read only when item 621 is visible. Otherwise its box is hidden.
-        EyeMeasVisibility = SxUnit.GetVisible(621)
-        AdvancedJitterBox.Visible = EyeMeasVisibility
-        If EyeMeasVisibility Then
-            Jitter2_Filter.Text = SxUnit.GetSxText(631)
-            Jitter2ClrVal = SxUnit.GetSxValue(627, 0)
-            If Jitter2ClrVal <> -1 Then
-                Jitter2_Level.Text = (Jitter2ClrVal / 100.0).ToString("0.00")
+        ' Jitter-2 is read only when COM_JITTER_2_MODE is visible. Otherwise its box is hidden.
+        Jitter2ModeVisibility = SxUnit.GetVisible(PhSxApi.COM_JITTER_2_MODE)
+        AdvancedJitterBox.Visible = Jitter2ModeVisibility
+        If Jitter2ModeVisibility Then
+            Jitter2_Filter.Text = SxUnit.GetSxText(PhSxApi.COM_JITTER_FILTER_2_VALUE)
+            Jitter2Val = SxUnit.GetSxValue(PhSxApi.COM_JITTER_2_LEVEL, 0)
+            If Jitter2Val <> -1 Then
+                Jitter2_Level.Text = (Jitter2Val / 100.0).ToString("0.00")
             End If
-            Jitter2Colour = SxUnit.GetSxColour(627)
+            Jitter2Colour = SxUnit.GetSxColour(PhSxApi.COM_JITTER_2_LEVEL)
             SetCol(Jitter2_Level, Jitter2Colour)
         End If
 
         ' Any nonzero item value counts as on.
-        VideoStatus = (SxUnit.GetSxValue(514, 0) <> 0)
-        EventsEnabled = (SxUnit.GetSxValue(512, 0) <> 0)
-        ' Box index 0 maps to item 512 and index 1 to item 514. VideoStatusLogSettings_ItemCheck
-        ' uses the same map.
-        VideoStatusLogSettings.SetItemChecked(0, EventsEnabled)
-        VideoStatusLogSettings.SetItemChecked(1, VideoStatus)
+        EdhCrcEnabled = (SxUnit.GetSxValue(PhSxApi.COM_ANLYS_LOG_EDHCRC_ENABLE, 0) <> 0)
+        InputStatusEnabled = (SxUnit.GetSxValue(PhSxApi.COM_ANLYS_LOG_INP_STATUS_ENABLE, 0) <> 0)
+        ' Box index 0 maps to COM_ANLYS_LOG_INP_STATUS_ENABLE and index 1 to
+        ' COM_ANLYS_LOG_EDHCRC_ENABLE. VideoStatusLogSettings_ItemCheck uses the same map.
+        VideoStatusLogSettings.SetItemChecked(0, InputStatusEnabled)
+        VideoStatusLogSettings.SetItemChecked(1, EdhCrcEnabled)
 
-        EyeErrVMeasVisibility = (SxUnit.GetSxValue(524, 0) <> 0)
-        EyeErrIMeasVisibility = (SxUnit.GetSxValue(520, 0) <> 0)
-        AncVisibility = (SxUnit.GetSxValue(521, 0) <> 0)
-        CrcFfVisibility = (SxUnit.GetSxValue(522, 0) <> 0)
-        EDHApVisibility = (SxUnit.GetSxValue(525, 0) <> 0)
-        JitterErrVisibility = (SxUnit.GetSxValue(523, 0) <> 0)
-        Jitter1ErrVisibility = (SxUnit.GetSxValue(517, 0) <> 0)
-        Jitter2ErrVisibility = (SxUnit.GetSxValue(519, 0) <> 0)
+        EyeRiseErrVisibility = (SxUnit.GetSxValue(PhSxApi.COM_ANLYS_LOG_EYE_RISE_TIME, 0) <> 0)
+        EyeFallErrVisibility = (SxUnit.GetSxValue(PhSxApi.COM_ANLYS_LOG_EYE_FALL_TIME, 0) <> 0)
+        EyeDiffErrVisibility = (SxUnit.GetSxValue(PhSxApi.COM_ANLYS_LOG_EYE_DIFF_TIME, 0) <> 0)
+        EyeAmplitudeErrVisibility = (SxUnit.GetSxValue(PhSxApi.COM_ANLYS_LOG_EYE_AMPLITUDE, 0) <> 0)
+        EyeOvershootErrVisibility = (SxUnit.GetSxValue(PhSxApi.COM_ANLYS_LOG_EYE_OVERSHOOT, 0) <> 0)
+        EyeUndershootErrVisibility = (SxUnit.GetSxValue(PhSxApi.COM_ANLYS_LOG_EYE_UNDERSHOOT, 0) <> 0)
+        Jitter1ErrVisibility = (SxUnit.GetSxValue(PhSxApi.COM_ANLYS_LOG_JITTER_1_ENABLE, 0) <> 0)
+        Jitter2ErrVisibility = (SxUnit.GetSxValue(PhSxApi.COM_ANLYS_LOG_JITTER_2_ENABLE, 0) <> 0)
 
         ' This index-to-item order must match the Select Case in EyeAndJitterErrors_ItemCheck.
-        EyeAndJitterErrors.SetItemChecked(0, CrcFfVisibility)
-        EyeAndJitterErrors.SetItemChecked(1, EDHApVisibility)
-        EyeAndJitterErrors.SetItemChecked(2, JitterErrVisibility)
-        EyeAndJitterErrors.SetItemChecked(3, EyeErrVMeasVisibility)
-        EyeAndJitterErrors.SetItemChecked(4, EyeErrIMeasVisibility)
-        EyeAndJitterErrors.SetItemChecked(5, AncVisibility)
+        EyeAndJitterErrors.SetItemChecked(0, EyeAmplitudeErrVisibility)
+        EyeAndJitterErrors.SetItemChecked(1, EyeOvershootErrVisibility)
+        EyeAndJitterErrors.SetItemChecked(2, EyeUndershootErrVisibility)
+        EyeAndJitterErrors.SetItemChecked(3, EyeRiseErrVisibility)
+        EyeAndJitterErrors.SetItemChecked(4, EyeFallErrVisibility)
+        EyeAndJitterErrors.SetItemChecked(5, EyeDiffErrVisibility)
         EyeAndJitterErrors.SetItemChecked(6, Jitter1ErrVisibility)
         EyeAndJitterErrors.SetItemChecked(7, Jitter2ErrVisibility)
 
-        LoggingEnabled = (SxUnit.GetSxValue(403, 0) <> 0)
+        LoggingEnabled = (SxUnit.GetSxValue(PhSxApi.COM_ANLYS_LOG_ENABLE, 0) <> 0)
         Logging_Enabled.SetItemChecked(0, LoggingEnabled)
 
-        Events = SxUnit.GetSxItemCount(400)
+        Events = SxUnit.GetSxItemCount(PhSxApi.COM_ANLYS_LOG_VIEW)
         Total_Events.Text = Events.ToString
         MSG_ERROR.Text = SxUnit.GetErrorString
 
@@ -337,7 +334,7 @@ Public Class Form1
         ' box blocks.
         If (MSG_ERROR.Text = "NACK") And SxUnit.RemoteDisabledError Then
             Dim MsgErr As String = "We connected but the remote unit does not have remote ctrl enabled" & Environment.NewLine & "or lacks the remote option. Disconnecting..." & Environment.NewLine & "Please enable remote and re-connect!"
-            Button1_Click(Me, EventArgs.Empty)
+            Disconnect_Click(Me, EventArgs.Empty)
             Application.DoEvents()
             MsgBox(MsgErr, MsgBoxStyle.Critical Or MsgBoxStyle.DefaultButton2, "Remote Control Error!")
         End If
@@ -367,9 +364,9 @@ Public Class Form1
         ' sends 0 and Checked sends 1.
         If Connect.Enabled = False Then
             If e.Index = 0 Then
-                SxUnit.SendSxValue(512, 0, e.NewValue)
+                SxUnit.SendSxValue(PhSxApi.COM_ANLYS_LOG_INP_STATUS_ENABLE, 0, e.NewValue)
             ElseIf e.Index = 1 Then
-                SxUnit.SendSxValue(514, 0, e.NewValue)
+                SxUnit.SendSxValue(PhSxApi.COM_ANLYS_LOG_EDHCRC_ENABLE, 0, e.NewValue)
             End If
         End If
     End Sub
@@ -378,25 +375,25 @@ Public Class Form1
     Private Sub EyeAndJitterErrors_ItemCheck(sender As Object, e As System.Windows.Forms.ItemCheckEventArgs) Handles EyeAndJitterErrors.ItemCheck
         If Connect.Enabled = False Then
             Select Case e.Index
-                Case 0 : SxUnit.SendSxValue(522, 0, e.NewValue)
-                Case 1 : SxUnit.SendSxValue(525, 0, e.NewValue)
-                Case 2 : SxUnit.SendSxValue(523, 0, e.NewValue)
-                Case 3 : SxUnit.SendSxValue(524, 0, e.NewValue)
-                Case 4 : SxUnit.SendSxValue(520, 0, e.NewValue)
-                Case 5 : SxUnit.SendSxValue(521, 0, e.NewValue)
-                Case 6 : SxUnit.SendSxValue(517, 0, e.NewValue)
-                Case 7 : SxUnit.SendSxValue(519, 0, e.NewValue)
+                Case 0 : SxUnit.SendSxValue(PhSxApi.COM_ANLYS_LOG_EYE_AMPLITUDE, 0, e.NewValue)
+                Case 1 : SxUnit.SendSxValue(PhSxApi.COM_ANLYS_LOG_EYE_OVERSHOOT, 0, e.NewValue)
+                Case 2 : SxUnit.SendSxValue(PhSxApi.COM_ANLYS_LOG_EYE_UNDERSHOOT, 0, e.NewValue)
+                Case 3 : SxUnit.SendSxValue(PhSxApi.COM_ANLYS_LOG_EYE_RISE_TIME, 0, e.NewValue)
+                Case 4 : SxUnit.SendSxValue(PhSxApi.COM_ANLYS_LOG_EYE_FALL_TIME, 0, e.NewValue)
+                Case 5 : SxUnit.SendSxValue(PhSxApi.COM_ANLYS_LOG_EYE_DIFF_TIME, 0, e.NewValue)
+                Case 6 : SxUnit.SendSxValue(PhSxApi.COM_ANLYS_LOG_JITTER_1_ENABLE, 0, e.NewValue)
+                Case 7 : SxUnit.SendSxValue(PhSxApi.COM_ANLYS_LOG_JITTER_2_ENABLE, 0, e.NewValue)
             End Select
         End If
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearEventBtn.Click
+    Private Sub ClearEventBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearEventBtn.Click
         Dim DialogStr As String = "Do you want to clear the event box? (" + Total_Events.Text + " events)"
         Dim Ret As MsgBoxResult = MsgBox(DialogStr, MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.DefaultButton2, "Clear Events")
         If Ret = MsgBoxResult.Yes Then
             EventBox.Items.Clear()
             'Init::Tell Sx unit that buffer has been read at index 0 so it can update new events in it.
-            SxUnit.SendSxValue(411, 0, 1)
+            SxUnit.SendSxValue(PhSxApi.COM_ANLYS_LOG_FORCE_CLEAR, 0, 1)
         End If
     End Sub
 
@@ -446,7 +443,7 @@ Public Class Form1
     Private Sub Logging_Enabled_ItemCheck(sender As Object, e As System.Windows.Forms.ItemCheckEventArgs) Handles Logging_Enabled.ItemCheck
         If Connect.Enabled = False Then
             If (e.Index = 0) Then
-                SxUnit.SendSxValue(403, 0, e.NewValue)
+                SxUnit.SendSxValue(PhSxApi.COM_ANLYS_LOG_ENABLE, 0, e.NewValue)
             End If
         End If
     End Sub
@@ -456,9 +453,9 @@ Public Class Form1
         Selected_Event.Text = "Selected: " + (EventBox.SelectedIndex + 1).ToString + " of " + EventBox.Items.Count.ToString
     End Sub
 
-    Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadLogBtn.Click
+    Private Sub LoadLogBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadLogBtn.Click
         Dim Str As String
-        Dim Events As Integer = SxUnit.GetSxItemCount(400)
+        Dim Events As Integer = SxUnit.GetSxItemCount(PhSxApi.COM_ANLYS_LOG_VIEW)
 
         EventBox.Items.Clear()
         Total_Events.Text = Events.ToString
@@ -468,7 +465,7 @@ Public Class Form1
         ' Indices run 0 through Events inclusive, which is Events + 1 reads. Blank texts are not
         ' listed.
         For i = 0 To Events
-            Str = SxUnit.GetItemText(400, i)
+            Str = SxUnit.GetItemText(PhSxApi.COM_ANLYS_LOG_VIEW, i)
             If Str.Trim <> "" Then
                 EventBox.Items.Add(Str)
             End If
@@ -487,7 +484,7 @@ Public Class Form1
     Private Sub IpAddress_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles IpAddress.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Enter goes through the same path as the Connect button.
-            Button2_Click(Me, EventArgs.Empty)
+            Connect_Click(Me, EventArgs.Empty)
         End If
     End Sub
 End Class
