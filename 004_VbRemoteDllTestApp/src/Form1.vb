@@ -119,34 +119,34 @@ Partial Public Class Form1
             Exit Sub
         End If
 
-        Dim handle As OpenConnection = DirectCast(Marshal.GetDelegateForFunctionPointer(pObjAddr, GetType(OpenConnection)), OpenConnection)
+        Dim handleOpen As OpenConnection = DirectCast(Marshal.GetDelegateForFunctionPointer(pObjAddr, GetType(OpenConnection)), OpenConnection)
         Dim newIpAdd As System.Text.StringBuilder = New System.Text.StringBuilder(IpBox.Text)
         Dim newPortAdd As UInteger = Convert.ToUInt32(Port.Value)
         ' p is the connection handle that every later call in this method takes.
-        Dim p As IntPtr = handle(newIpAdd, newPortAdd)
+        Dim p As IntPtr = handleOpen(newIpAdd, newPortAdd)
 
 
         '/*-------------------------------Run new test- turn generator on-------------------------------------------------*/
-        Dim hD As Integer
+        Dim dataValue As Integer
         pObjAddr = GetProcAddress(pDLL, "SetValue")
-        Dim handle2 As SetValue = DirectCast(Marshal.GetDelegateForFunctionPointer(pObjAddr, GetType(SetValue)), SetValue)
+        Dim handleSetValue As SetValue = DirectCast(Marshal.GetDelegateForFunctionPointer(pObjAddr, GetType(SetValue)), SetValue)
 
-        ' The same numbers appear in RunNewBtn_Click as pollingMode, miscStatusCmdId,
-        ' sxInputSdiCmdId and eventsFilterCmdId, so keep the two paths in step.
-        Dim type As UInteger = 16
-        Dim ctrlId As UInteger = 682
-        Dim RxCtrlId As UInteger = 2713
-        Dim rxEvId As UInteger = 10882
+        ' The same numbers appear in RunNewBtn_Click under the same names, so keep the two paths
+        ' in step.
+        Dim genBouncingBoxCmdId As UInteger = 16
+        Dim miscStatusCmdId As UInteger = 682
+        Dim rxInputCmdId As UInteger = 2713
+        Dim eventsFilterCmdId As UInteger = 10882
 
-        ' hD is passed ByRef throughout, so getters overwrite it and it must be reset before each
-        ' setter.
-        hD = 1
+        ' dataValue is passed ByRef throughout, so getters overwrite it and it must be reset before
+        ' each setter.
+        dataValue = 1
         AddMsg("Phabrix Old Dll")
         AddMsg("Turn on Generator bouncing box")
 
         ' CShort throws OverflowException for an ID above 32767. Every ID used here, up to 10882,
         ' fits.
-        Dim rv As Integer = handle2(p, CShort(type), hD)
+        Dim rv As Integer = handleSetValue(p, CShort(genBouncingBoxCmdId), dataValue)
         ' This path aborts only on a return of 1. The new library's result is checked for 0 and -5
         ' instead.
         If (rv = 1) Then
@@ -161,32 +161,32 @@ Partial Public Class Form1
         '/*-----------------------------------get Misc Status Block--------------------------------------------------*/
         AddMsg("Get Misc Status - all pixels")
         pObjAddr = GetProcAddress(pDLL, "GetValue")
-        Dim handle3 As GetValue = DirectCast(Marshal.GetDelegateForFunctionPointer(pObjAddr, GetType(GetValue)), GetValue)
-        handle3(p, CShort(ctrlId), hD)
-        Me.AddMsg(hD)
+        Dim handleGetValue As GetValue = DirectCast(Marshal.GetDelegateForFunctionPointer(pObjAddr, GetType(GetValue)), GetValue)
+        handleGetValue(p, CShort(miscStatusCmdId), dataValue)
+        Me.AddMsg(dataValue)
 
         '/*-----------------------------------get slot 1 text such as format info--------------------------------------------------*/
         pObjAddr = GetProcAddress(pDLL, "GetText")
-        Dim handle4 As GetText = DirectCast(Marshal.GetDelegateForFunctionPointer(pObjAddr, GetType(GetText)), GetText)
+        Dim handleGetText As GetText = DirectCast(Marshal.GetDelegateForFunctionPointer(pObjAddr, GetType(GetText)), GetText)
         ' The capacity 50 must be at least the BufferSize passed, here and in the reuse below.
-        Dim sb As New System.Text.StringBuilder(50)
+        Dim sbGetText As New System.Text.StringBuilder(50)
 
-        handle4(p, CShort(RxCtrlId), sb, 50) ' get info from slot 1
+        handleGetText(p, CShort(rxInputCmdId), sbGetText, 50) ' get info from slot 1
         AddMsg("Get RX slot 1 info")
-        AddMsg(sb.ToString())
+        AddMsg(sbGetText.ToString())
 
         '/*-----------------------------------get RX input status text such as std standard info--------------------------------------------------*/
-        Dim CtrlId2 As Integer = 565 'RX Slot 1 Input Status
-        handle4(p, CShort(CtrlId2), sb, 50) ' get info from slot 1
+        Dim sxInputCmdId As Integer = 565 'RX Slot 1 Input Status
+        handleGetText(p, CShort(sxInputCmdId), sbGetText, 50) ' get info from slot 1
         AddMsg("Get SX Input status")
-        AddMsg(sb.ToString())
+        AddMsg(sbGetText.ToString())
 
         '/*------------------------------------------------set Rx events filter-------------------------------------------------------*/
         pObjAddr = GetProcAddress(pDLL, "SetText")
-        Dim handle7 As SetText = DirectCast(Marshal.GetDelegateForFunctionPointer(pObjAddr, GetType(SetText)), SetText)
+        Dim handleSetText As SetText = DirectCast(Marshal.GetDelegateForFunctionPointer(pObjAddr, GetType(SetText)), SetText)
         AddMsg("Setting Rx events filter text to:- Morgan")
-        Dim sb5 As New System.Text.StringBuilder("Morgan")
-        handle7.Invoke(p, CShort(rxEvId), sb5)
+        Dim sbSetText As New System.Text.StringBuilder("Morgan")
+        handleSetText.Invoke(p, CShort(eventsFilterCmdId), sbSetText)
         AddMsg("Done setting events filter text")
 
         '/*--------------------------------------get pattern name at specified index--------------------------------------------------------*/
@@ -195,10 +195,10 @@ Partial Public Class Form1
         Dim handleGetItemText As GetItemText = DirectCast(Marshal.GetDelegateForFunctionPointer(pObjAddr, GetType(GetItemText)), GetItemText)
         ' The same command ID serves GetItemCount, GetItemValue, SetItemValue and SetItemText, so
         ' all of them act on one list.
-        Dim cmdIdGetItemText As Integer = 15
+        Dim cmdIdPatternSel As Integer = 15
         Dim itemIndex As Integer = 5 ' 75% bars
         Dim sbGetItemText As New System.Text.StringBuilder(100)
-        handleGetItemText(p, CShort(cmdIdGetItemText), sbGetItemText, 100, itemIndex)
+        handleGetItemText(p, CShort(cmdIdPatternSel), sbGetItemText, 100, itemIndex)
         AddMsg("Get Item Text for COM_GEN1_PATTERN_SEL, e.g. item number 5")
         AddMsg(sbGetItemText.ToString())
 
@@ -206,26 +206,26 @@ Partial Public Class Form1
         '/*--------------------------------------getter--------------------------------------------------------*/
         pObjAddr = GetProcAddress(pDLL, "GetItemCount")
         Dim handleGetItemCount As GetItemCount = DirectCast(Marshal.GetDelegateForFunctionPointer(pObjAddr, GetType(GetItemCount)), GetItemCount)
-        handleGetItemCount(p, CShort(cmdIdGetItemText), hD)
+        handleGetItemCount(p, CShort(cmdIdPatternSel), dataValue)
         AddMsg("Get Item Count for COM_GEN1_PATTERN_SEL")
-        AddMsg(hD)
+        AddMsg(dataValue)
 
         '/*--------------------------------------Get Item Value indexed by combo box item count --------------------------------------------------------*/
         '/*--------------------------------------getter--------------------------------------------------------*/
         pObjAddr = GetProcAddress(pDLL, "GetItemValue")
         Dim handleGetItemValue As GetItemValue = DirectCast(Marshal.GetDelegateForFunctionPointer(pObjAddr, GetType(GetItemValue)), GetItemValue)
         AddMsg("Get Item Value for COM_GEN1_PATTERN_SEL, e.g. item number 5")
-        handleGetItemValue(p, CShort(cmdIdGetItemText), hD, itemIndex)
-        AddMsg(hD)
+        handleGetItemValue(p, CShort(cmdIdPatternSel), dataValue, itemIndex)
+        AddMsg(dataValue)
 
         '/*--------------------------------------Set Item Value indexed by combo box item count --------------------------------------------------------*/
         '/*--------------------------------------setter--------------------------------------------------------*/
         pObjAddr = GetProcAddress(pDLL, "SetItemValue")
         Dim handleSetItemValue As SetItemValue = DirectCast(Marshal.GetDelegateForFunctionPointer(pObjAddr, GetType(SetItemValue)), SetItemValue)
         AddMsg("Set Item Value for COM_GEN1_PATTERN_SEL, e.g. item number 5")
-        ' SetItemValue reads hD as its input, so it is set just before the call.
-        hD = 5
-        handleSetItemValue(p, CShort(cmdIdGetItemText), hD, itemIndex)
+        ' SetItemValue reads dataValue as its input, so it is set just before the call.
+        dataValue = 5
+        handleSetItemValue(p, CShort(cmdIdPatternSel), dataValue, itemIndex)
 
         '/*--------------------------------------Set Item Text indexed by combo box item count --------------------------------------------------------*/
         '/*--------------------------------------setter--------------------------------------------------------*/
@@ -233,7 +233,7 @@ Partial Public Class Form1
         pObjAddr = GetProcAddress(pDLL, "SetItemText")
         Dim handleSetItemText As SetItemText = DirectCast(Marshal.GetDelegateForFunctionPointer(pObjAddr, GetType(SetItemText)), SetItemText)
         Dim sbSetItemText As New System.Text.StringBuilder("75NewerBars")
-        handleSetItemText(p, CShort(cmdIdGetItemText), sbSetItemText, itemIndex)
+        handleSetItemText(p, CShort(cmdIdPatternSel), sbSetItemText, itemIndex)
 
         '/*-----------------------------------------------------------get the RX HDMI*-----------------------------------------------------------------*/
 
@@ -293,29 +293,26 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub RunNewBtn_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RunNewBtn.Click
 
-        ' These values are passed by position, and several fill the CommandType argument rather
-        ' than the one their name suggests: getLogStringsCmdId (21) is the CommandType for both
-        ' status reads, and getSxLcdCmdId (56) is the CommandType for both LCD captures.
-        Dim ctrlId As UInteger = 5
-        Dim getLogStringsCmdId As UInteger = 21
-        Dim rxEventsFilterCmdType As UInteger = 20
-        Dim rxEventsFilterCmdId As UInteger = 6
-        Dim getGenFRArrayCmdId As UInteger = 29
-        Dim getSxLcdCmdType As UInteger = 28
-        Dim getSxLcdCmdId As UInteger = 56
+        ' Message types (CommandType), then command ids (CommandId).
+        Dim setValueCmdType As UInteger = 5
+        Dim getValueCmdType As UInteger = 21
+        Dim getTextCmdType As UInteger = 20
+        Dim setTextCmdType As UInteger = 6
+        Dim getItemStringsCmdType As UInteger = 29
+        Dim getItemValuesCmdType As UInteger = 28
+        Dim getLcdCmdType As UInteger = 56
 
-        Dim pollingMode As UInteger = 16
+        Dim genBouncingBoxCmdId As UInteger = 16
         Dim miscStatusCmdId As UInteger = 682
-        Dim sxInputSdiCmdId As UInteger = 2713
+        Dim rxInputCmdId As UInteger = 2713
         Dim eventsFilterCmdId As UInteger = 10882
 
-        Dim genFRArraySize As Integer
         Dim FrArr As Integer()
         Dim FrStrArr As String()
         Dim eLogsArr As String()
 
-        Dim ReturnValue As Integer
-        Dim sd As Integer
+        Dim status As Integer
+        Dim returnValue As Integer
         Dim buff As String
         Dim objfilestream As FileStream
 
@@ -334,40 +331,40 @@ Partial Public Class Form1
 
         '/*--------------------------------------------Test Pattern Generator Operation Mode=1---------------------------------------------------------------*/
         '/*--------------------------------------------Turn on Generator and see bouncing box--------------------------------------------------------------------------*/
-        ReturnValue = PhSendMsg(IpAd, NewIpPort, ctrlId, pollingMode, 0, 1, IpdAdd, inputPath, sd, 0)
+        status = PhSendMsg(IpAd, NewIpPort, setValueCmdType, genBouncingBoxCmdId, 0, 1, IpdAdd, inputPath, returnValue, 0)
 
         ' 0 is treated as a connection failure and -5 as remote control disabled. Any other result
         ' continues.
-        If ReturnValue = 0 Then
+        If status = 0 Then
             MessageBox.Show("Check ip, port", "Error")
             Exit Sub
         End If
 
-        If (ReturnValue = -5) Then
+        If (status = -5) Then
             MessageBox.Show("Remote Control Disabled", "Error")
             Exit Sub
         End If
 
 
         AddMsg("Return status")
-        AddMsg(ReturnValue)
+        AddMsg(status)
 
         '/*-----------------------------------------------------get Misc Status Block--------------------------------------------------*/
-        ReturnValue = PhSendMsg(IpAd, NewIpPort, getLogStringsCmdId, miscStatusCmdId, 0, 0, IpdAdd, inputPath, sd, 0)
+        status = PhSendMsg(IpAd, NewIpPort, getValueCmdType, miscStatusCmdId, 0, 0, IpdAdd, inputPath, returnValue, 0)
         AddMsg("Get Misc Status-All Pixels")
 
-        ' sd is shared by all calls, so this prints whatever the latest call left in it.
-        AddMsg(sd)
+        ' returnValue is shared by all calls, so this prints whatever the latest call left in it.
+        AddMsg(returnValue)
         AddMsg("Return status")
-        AddMsg(ReturnValue)
+        AddMsg(status)
 
         '/*-------------------------------------------------get picture line number------------------------------------------------------------*/
         Dim getPictureLineNumberCommand As UInteger = 575
-        ReturnValue = PhSendMsg(IpAd, NewIpPort, getLogStringsCmdId, getPictureLineNumberCommand, 0, 0, IpdAdd, inputPath, sd, 0)
+        status = PhSendMsg(IpAd, NewIpPort, getValueCmdType, getPictureLineNumberCommand, 0, 0, IpdAdd, inputPath, returnValue, 0)
         AddMsg("Get Picture Line Number")
-        AddMsg(sd)
+        AddMsg(returnValue)
         AddMsg("Return status")
-        AddMsg(ReturnValue)
+        AddMsg(status)
 
         '/*--------------------------------------------get RX input 1 text such as std standard info-------------------------------------------------*/
         Dim IpText As System.Text.StringBuilder = New System.Text.StringBuilder("")
@@ -375,16 +372,16 @@ Partial Public Class Form1
         ' read.
         Dim Text As System.Text.StringBuilder = New System.Text.StringBuilder(100)
         AddMsg("Get RX input 1 status")
-        ReturnValue = PhSendMsg(IpAd, NewIpPort, rxEventsFilterCmdType, sxInputSdiCmdId, 0, 0, IpText, Text, sd, 100)
+        status = PhSendMsg(IpAd, NewIpPort, getTextCmdType, rxInputCmdId, 0, 0, IpText, Text, returnValue, 100)
         AddMsg("RX Input 1 std=")
         AddMsg(Text.ToString())
         AddMsg("Return status")
-        AddMsg(ReturnValue)
+        AddMsg(status)
 
         '/*--------------------------------------------get RX input status text such as std standard info---------------------------------------------*/
-        Dim CtrlId2 As Integer = 565 'RX Slot 1 Input Status
+        Dim sxInputCmdId As Integer = 565 'RX Slot 1 Input Status
         ' CType to UInteger throws OverflowException on a negative ID.
-        ReturnValue = PhSendMsg(IpAd, NewIpPort, rxEventsFilterCmdType, CType(CtrlId2, UInteger), 0, 0, IpText, Text, sd, 100)
+        status = PhSendMsg(IpAd, NewIpPort, getTextCmdType, CType(sxInputCmdId, UInteger), 0, 0, IpText, Text, returnValue, 100)
         AddMsg("Get SX Input status")
         AddMsg(Text.ToString())
 
@@ -393,27 +390,26 @@ Partial Public Class Form1
         Dim rxEvFiltText As System.Text.StringBuilder = New System.Text.StringBuilder("TestingVb")
         Dim rxEvFiltOpBuf As System.Text.StringBuilder = New System.Text.StringBuilder("")
         AddMsg("Change RX Eventsfilter text to:- TestingVb")
-        ReturnValue = PhSendMsg(IpAd, NewIpPort, rxEventsFilterCmdId, eventsFilterCmdId, 0, 0, rxEvFiltText, rxEvFiltOpBuf, sd, 0)
+        status = PhSendMsg(IpAd, NewIpPort, setTextCmdType, eventsFilterCmdId, 0, 0, rxEvFiltText, rxEvFiltOpBuf, returnValue, 0)
         AddMsg("Return status")
-        AddMsg(ReturnValue)
+        AddMsg(status)
 
         '/*----------------------------------------Get Logs-----------------------------------------------------------------------------------------*/
         Dim strLogInipText As System.Text.StringBuilder = New System.Text.StringBuilder("")
         Dim logsOpBuf As System.Text.StringBuilder = New System.Text.StringBuilder(1000)
         Dim getLogCmd As UInteger = 400
         AddMsg("Get Log Strings")
-        ReturnValue = PhSendMsg(IpAd, NewIpPort, getGenFRArrayCmdId, getLogCmd, 0, 0, strLogInipText, logsOpBuf, sd, 1000)
-        Dim buff3 As String = logsOpBuf.ToString()
+        status = PhSendMsg(IpAd, NewIpPort, getItemStringsCmdType, getLogCmd, 0, 0, strLogInipText, logsOpBuf, returnValue, 1000)
         ' The logs come back as one tab-separated string. "a<tab>b" gives {"a", "b"}, and an empty
         ' reply gives one empty entry.
-        eLogsArr = buff3.Split(New [Char]() {Microsoft.VisualBasic.ChrW(9)})
+        eLogsArr = logsOpBuf.ToString().Split(New [Char]() {Microsoft.VisualBasic.ChrW(9)})
         AddMsg("Start printing Log Strings")
         For Each buff In eLogsArr
             AddMsg(buff)
         Next
         AddMsg("End printing Log Strings")
         AddMsg("Return status")
-        AddMsg(ReturnValue)
+        AddMsg(status)
 
         '/*------------------------------------------get Generator Frame array---------------------------------------------*/
 
@@ -421,19 +417,17 @@ Partial Public Class Form1
         Dim GenFrArrayBuf As System.Text.StringBuilder = New System.Text.StringBuilder(500)
         Dim getGeneratorFramRateCmdId As UInteger = 13
         AddMsg("Get Rx Generator Frame Rate Array")
-        ReturnValue = PhSendMsg(IpAd, NewIpPort, getSxLcdCmdType, getGeneratorFramRateCmdId, 0, 0, GenFrRArrayInText, GenFrArrayBuf, sd, 500)
-        Dim buff2 As String = GenFrArrayBuf.ToString()
-        FrStrArr = buff2.Split(New [Char]() {Microsoft.VisualBasic.ChrW(9)})
-        genFRArraySize = FrStrArr.Length
+        status = PhSendMsg(IpAd, NewIpPort, getItemValuesCmdType, getGeneratorFramRateCmdId, 0, 0, GenFrRArrayInText, GenFrArrayBuf, returnValue, 500)
+        FrStrArr = GenFrArrayBuf.ToString().Split(New [Char]() {Microsoft.VisualBasic.ChrW(9)})
         ' ReDim gives an upper bound, so FrArr has one more slot than there are fields. For
         ' "25<tab>30<tab>" FrStrArr is {"25", "30", ""}, FrArr has 4 slots and only 2 are filled.
-        ReDim FrArr(genFRArraySize)
+        ReDim FrArr(FrStrArr.Length)
         Dim position As Integer = 0
         AddMsg("Return status")
-        AddMsg(ReturnValue)
+        AddMsg(status)
 
         ' Frame rates are parsed only when the call returns 1.
-        If (ReturnValue = 1) Then
+        If (status = 1) Then
             AddMsg("Printing Generator frame rate array")
             For Each buff In FrStrArr
                 ' Empty fields, such as the one after a trailing tab, are skipped so that position
@@ -468,15 +462,15 @@ Partial Public Class Form1
         ' The same buffer is reused for the second capture.
         Dim RxHdlcdArr(10000000) As Byte
         Dim RxHdmlcd As Integer = 2
-        ' For LCD captures the LCD selector goes in DataValue with CommandId 0, and sd receives
-        ' the byte count that is then written to the file.
-        ReturnValue = PhSendMsg(IpAd, NewIpPort, getSxLcdCmdId, 0, 0, RxHdmlcd, RxHdmlcdInp, RxHdlcdArr, sd, CUInt(RxHdlcdArr.Length))
-        ' Only a capture that succeeded (1) set sd, so only that one is written.
-        If ReturnValue = 1 Then
+        ' For LCD captures the LCD selector goes in DataValue with CommandId 0, and returnValue
+        ' receives the byte count that is then written to the file.
+        status = PhSendMsg(IpAd, NewIpPort, getLcdCmdType, 0, 0, RxHdmlcd, RxHdmlcdInp, RxHdlcdArr, returnValue, CUInt(RxHdlcdArr.Length))
+        ' Only a capture that succeeded (1) set returnValue, so only that one is written.
+        If status = 1 Then
             objfilestream = New FileStream("HDMI.bmp", FileMode.Create, FileAccess.Write)
-            ' Write throws if sd is negative or larger than the buffer. A relative file name
-            ' resolves against the current directory.
-            objfilestream.Write(RxHdlcdArr, 0, sd)
+            ' Write throws if returnValue is negative or larger than the buffer. A relative file
+            ' name resolves against the current directory.
+            objfilestream.Write(RxHdlcdArr, 0, returnValue)
             ' The stream is closed before objfilestream is reassigned for the next file.
             objfilestream.Close()
         End If
@@ -485,14 +479,14 @@ Partial Public Class Form1
 
         Dim SxLcd As Integer = 1
         AddMsg("Get SX LCD")
-        ReturnValue = PhSendMsg(IpAd, NewIpPort, getSxLcdCmdId, 0, 0, SxLcd, RxHdmlcdInp, RxHdlcdArr, sd, CUInt(RxHdlcdArr.Length))
-        If ReturnValue = 1 Then
+        status = PhSendMsg(IpAd, NewIpPort, getLcdCmdType, 0, 0, SxLcd, RxHdmlcdInp, RxHdlcdArr, returnValue, CUInt(RxHdlcdArr.Length))
+        If status = 1 Then
             objfilestream = New FileStream("SX_LCD.bmp", FileMode.Create, FileAccess.Write)
-            objfilestream.Write(RxHdlcdArr, 0, sd)
+            objfilestream.Write(RxHdlcdArr, 0, returnValue)
             objfilestream.Close()
         End If
         AddMsg("Return status")
-        AddMsg(ReturnValue)
+        AddMsg(status)
 
     End Sub
 
