@@ -123,10 +123,7 @@ namespace CsharpRemoteDllTestApp
         private void RunBtn_Click(object sender, EventArgs e)
         {
             UInt32 SetCommand = 16;
-            StringBuilder ReturnText = new StringBuilder("");
-
-            StringBuilder SendText = new StringBuilder("");
-            StringBuilder IpAddress = new StringBuilder((IpBox.Text).ToString());
+            StringBuilder IpAddress = new StringBuilder(IpBox.Text);
             UInt32 IpPort = (UInt32)Port.Value;
             Int32 DataValue;
             AddMsg("Mirobex Old Dll"); 
@@ -134,20 +131,20 @@ namespace CsharpRemoteDllTestApp
             // Loading a module that is already loaded raises its reference count, and FreeLibrary
             // at the end lowers it again.
             IntPtr Handle = LoadLibrary(DllPath);
-            IntPtr OpenPtr = GetProcAddress(Handle, "OpenConnection");
+            IntPtr ProcPtr = GetProcAddress(Handle, "OpenConnection");
             // GetProcAddress returns IntPtr.Zero for an unknown export or a library that did not
             // load, and GetDelegateForFunctionPointer would throw on a zero pointer.
-            if (OpenPtr == IntPtr.Zero)
+            if (ProcPtr == IntPtr.Zero)
             {
                 MessageBox.Show("Can't load " + DllPath, "Error");
                 FreeLibrary(Handle);
                 return;
             }
-            OpenConnection OpenUnit = (OpenConnection)Marshal.GetDelegateForFunctionPointer(OpenPtr, typeof(OpenConnection));
+            OpenConnection OpenUnit = (OpenConnection)Marshal.GetDelegateForFunctionPointer(ProcPtr, typeof(OpenConnection));
             IntPtr SxCnt = OpenUnit(IpAddress, IpPort);
 
-            OpenPtr = GetProcAddress(Handle, "SetValue");
-            SetValue SetVal = (SetValue)Marshal.GetDelegateForFunctionPointer(OpenPtr ,typeof(SetValue));
+            ProcPtr = GetProcAddress(Handle, "SetValue");
+            SetValue SetVal = (SetValue)Marshal.GetDelegateForFunctionPointer(ProcPtr ,typeof(SetValue));
 
             AddMsg("Turn on Generator bouncing box"); 
             Int32 Status = SetVal(SxCnt, (Int16)SetCommand, ref DataValue);
@@ -163,16 +160,16 @@ namespace CsharpRemoteDllTestApp
 
 
             DataValue = 0;
-            OpenPtr = GetProcAddress(Handle, "GetValue");
-            GetValue GetVal = (GetValue)Marshal.GetDelegateForFunctionPointer(OpenPtr, typeof(GetValue));
+            ProcPtr = GetProcAddress(Handle, "GetValue");
+            GetValue GetVal = (GetValue)Marshal.GetDelegateForFunctionPointer(ProcPtr, typeof(GetValue));
             UInt32 CommandId = 682;
             GetVal(SxCnt, (Int16)CommandId, ref DataValue);
             AddMsg("Get All Pixels");
             AddMsg(DataValue);
 
 
-            OpenPtr = GetProcAddress(Handle, "GetText");
-            GetText GetT = (GetText)Marshal.GetDelegateForFunctionPointer(OpenPtr, typeof(GetText));
+            ProcPtr = GetProcAddress(Handle, "GetText");
+            GetText GetT = (GetText)Marshal.GetDelegateForFunctionPointer(ProcPtr, typeof(GetText));
             UInt32 BufferSize = 50;
             // The capacity 50 must match BufferSize so the library does not write past the managed
             // buffer.
@@ -189,50 +186,48 @@ namespace CsharpRemoteDllTestApp
             AddMsg(ReTxt.ToString());
 
             AddMsg("Set RX event filter text to:- TestingRX");
-            OpenPtr = GetProcAddress(Handle, "SetText");
-            SetText SetT = (SetText)Marshal.GetDelegateForFunctionPointer(OpenPtr, typeof(SetText));
+            ProcPtr = GetProcAddress(Handle, "SetText");
+            SetText SetT = (SetText)Marshal.GetDelegateForFunctionPointer(ProcPtr, typeof(SetText));
             StringBuilder SetTxt = new StringBuilder("TestingRX");
             SetT(SxCnt, (Int16)10882, SetTxt);
 
             AddMsg("Get Item Text for COM_GEN1_PATTERN_SEL, e.g. item number 5");
-            OpenPtr = GetProcAddress(Handle, "GetItemText");
-            GetItemText GetIT = (GetItemText)Marshal.GetDelegateForFunctionPointer(OpenPtr, typeof(GetItemText));
-            UInt32 Size50 = 50;
-            UInt32 ItemIndex = 5;
-            Int32 MyNum = 5;
+            ProcPtr = GetProcAddress(Handle, "GetItemText");
+            GetItemText GetIT = (GetItemText)Marshal.GetDelegateForFunctionPointer(ProcPtr, typeof(GetItemText));
+            Int32 ItemIndex = 5;
             StringBuilder ITxt1 = new StringBuilder(50);
-            GetIT(SxCnt, (Int16)15, ITxt1, Size50, (Int32)ItemIndex);
+            GetIT(SxCnt, (Int16)15, ITxt1, BufferSize, ItemIndex);
             AddMsg(ITxt1.ToString());
             
-            OpenPtr = GetProcAddress(Handle, "GetItemCount");
-            GetItemCount GetICnt = (GetItemCount)Marshal.GetDelegateForFunctionPointer(OpenPtr, typeof(GetItemCount));
+            ProcPtr = GetProcAddress(Handle, "GetItemCount");
+            GetItemCount GetICnt = (GetItemCount)Marshal.GetDelegateForFunctionPointer(ProcPtr, typeof(GetItemCount));
             DataValue = 0;
             GetICnt(SxCnt, (Int16)15, ref DataValue);
             AddMsg("Get Item Count for COM_GEN1_PATTERN_SEL");
             AddMsg(DataValue);
 
 
-            OpenPtr = GetProcAddress(Handle, "GetItemValue");
-            GetItemValue GetIV = (GetItemValue)Marshal.GetDelegateForFunctionPointer(OpenPtr, typeof(GetItemValue));
+            ProcPtr = GetProcAddress(Handle, "GetItemValue");
+            GetItemValue GetIV = (GetItemValue)Marshal.GetDelegateForFunctionPointer(ProcPtr, typeof(GetItemValue));
             AddMsg("Get Item Value for COM_GEN1_PATTERN_SEL, e.g. item number 5");
-            GetIV(SxCnt, (Int16)15, ref DataValue, MyNum);
+            GetIV(SxCnt, (Int16)15, ref DataValue, ItemIndex);
             AddMsg(DataValue);
 
             AddMsg("Set Item Value for COM_GEN1_PATTERN_SEL, e.g. item number 5"); 
-            OpenPtr = GetProcAddress(Handle, "SetItemValue");
-            SetItemValue SetIV = (SetItemValue)Marshal.GetDelegateForFunctionPointer(OpenPtr, typeof(SetItemValue));
+            ProcPtr = GetProcAddress(Handle, "SetItemValue");
+            SetItemValue SetIV = (SetItemValue)Marshal.GetDelegateForFunctionPointer(ProcPtr, typeof(SetItemValue));
             DataValue = 5;
             AddMsg("Set Item Text for COM_GEN1_PATTERN_SEL, e.g. item number 5 to:- 75%NewBars");
-            // Writes value 5 into item 5 (MyNum) of command 15.
-            SetIV(SxCnt, (Int16)15, ref DataValue, MyNum);
-            OpenPtr = GetProcAddress(Handle, "SetItemText");
-            SetItemText SetIT = (SetItemText)Marshal.GetDelegateForFunctionPointer(OpenPtr, typeof(SetItemText));
+            // Writes value 5 into item 5 (ItemIndex) of command 15.
+            SetIV(SxCnt, (Int16)15, ref DataValue, ItemIndex);
+            ProcPtr = GetProcAddress(Handle, "SetItemText");
+            SetItemText SetIT = (SetItemText)Marshal.GetDelegateForFunctionPointer(ProcPtr, typeof(SetItemText));
             StringBuilder SITxt1= new StringBuilder("75NewBars");
-            SetIT(SxCnt, (Int16)15, SITxt1, MyNum);
+            SetIT(SxCnt, (Int16)15, SITxt1, ItemIndex);
             
             AddMsg("Get RX Hdmi lcd"); 
-            OpenPtr = GetProcAddress(Handle, "GetLCD");
-            GetLCD GetVc = (GetLCD)Marshal.GetDelegateForFunctionPointer(OpenPtr, typeof(GetLCD));
+            ProcPtr = GetProcAddress(Handle, "GetLCD");
+            GetLCD GetVc = (GetLCD)Marshal.GetDelegateForFunctionPointer(ProcPtr, typeof(GetLCD));
             const int DisplayHdmi              = 2;
             StringBuilder Path = new StringBuilder(".\\HDMI.bmp");
             // The library writes the bitmap itself to the given path. Display 2 is HDMI
@@ -246,8 +241,8 @@ namespace CsharpRemoteDllTestApp
             GetVc(SxCnt, DisplaySx, Path);
             AddMsg("Done:- Got SX lcd");
 
-            OpenPtr= GetProcAddress(Handle,"CloseConnection");
-            CloseConnection CloseUnit = (CloseConnection)Marshal.GetDelegateForFunctionPointer(OpenPtr, typeof(CloseConnection));
+            ProcPtr= GetProcAddress(Handle,"CloseConnection");
+            CloseConnection CloseUnit = (CloseConnection)Marshal.GetDelegateForFunctionPointer(ProcPtr, typeof(CloseConnection));
             CloseUnit(SxCnt);
             FreeLibrary(Handle);
        }
@@ -258,8 +253,8 @@ namespace CsharpRemoteDllTestApp
         /// </summary>
         private void RunNewBtn_Click(object sender, EventArgs e)
         {
-            const UInt32 WriteCommand = 16; //Turn on generator CH1 put bouncing box
-            const UInt32 RemoteEnableQueryCommand = 5;
+            const UInt32 BouncingBoxCommand = 16; //Turn on generator CH1 put bouncing box
+            const UInt32 WriteCommand = 5;
             const UInt32 ReadCommandText = 20;
             const UInt32 ReadCommand = 21;
             const UInt32 WriteTextCommand = 6;
@@ -269,7 +264,7 @@ namespace CsharpRemoteDllTestApp
             const UInt32 GetMiscCommand = 682; //Get all pixels green  
             StringBuilder SendText = new StringBuilder("");
             StringBuilder ReturnText = new StringBuilder("");
-            StringBuilder IpAddress = new StringBuilder((IpBox.Text).ToString());
+            StringBuilder IpAddress = new StringBuilder(IpBox.Text);
             UInt32 IpPort = (UInt32)Port.Value;
             int ReturnValue = 0;
 
@@ -278,7 +273,7 @@ namespace CsharpRemoteDllTestApp
             AddMsg("Turn on Generator bouncing box"); 
             // Status 0 is taken as no connection and -5 as remote disabled. Any other value lets
             // the sequence continue.
-            int Status = PhSendMsg(IpAddress, IpPort, RemoteEnableQueryCommand, WriteCommand, 0, 1, SendText, ReturnText, ref ReturnValue, 0);
+            int Status = PhSendMsg(IpAddress, IpPort, WriteCommand, BouncingBoxCommand, 0, 1, SendText, ReturnText, ref ReturnValue, 0);
             if (Status == 0)
             {
                 MessageBox.Show("Check ip, port", "Error");
@@ -333,11 +328,11 @@ namespace CsharpRemoteDllTestApp
 
 
             AddMsg("Change RX Events Filters Text to:- TestingRX"); 
-            StringBuilder ReadTxt = new StringBuilder("TestingRX");
+            StringBuilder WriteTxt = new StringBuilder("TestingRX");
             StringBuilder ReturnTxt = new StringBuilder("");
             // The text to write goes in through SendText. The empty ReturnTxt with length 0
             // receives nothing.
-            Status = PhSendMsg(IpAddress, IpPort, WriteTextCommand, 10882, 0, 0, ReadTxt, ReturnTxt, ref ReturnValue, 0);
+            Status = PhSendMsg(IpAddress, IpPort, WriteTextCommand, 10882, 0, 0, WriteTxt, ReturnTxt, ref ReturnValue, 0);
             AddMsg("Return status");
             AddMsg(Status);
 
@@ -358,16 +353,16 @@ namespace CsharpRemoteDllTestApp
             AddMsg("End Printing Log Strings");
 
             StringBuilder TextFrameRate = new StringBuilder("");
-            StringBuilder ReadTxt2000 = new StringBuilder(500);
+            StringBuilder FrameRateTxt = new StringBuilder(500);
             AddMsg("Get RX Generator Frame Rate Array");
-            Status = PhSendMsg(IpAddress, IpPort, RXCommand, 13, 0, 0, TextFrameRate, ReadTxt2000, ref ReturnValue, 500);
+            Status = PhSendMsg(IpAddress, IpPort, RXCommand, 13, 0, 0, TextFrameRate, FrameRateTxt, ref ReturnValue, 500);
             AddMsg("Return status");
             AddMsg(Status);
 
             // The frame rates are parsed only when Status is 1.
             if (Status == 1)
             {
-                string[] FrameRateTextArray = ReadTxt2000.ToString().Split('\t');
+                string[] FrameRateTextArray = FrameRateTxt.ToString().Split('\t');
                 // The array is sized to the piece count, which is never less than the non-empty
                 // count i. For example, "25\t30\t" splits into three pieces and fills two slots.
                 int[] FrameRateArray = new int[FrameRateTextArray.Length];
