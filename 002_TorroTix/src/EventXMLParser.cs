@@ -51,8 +51,7 @@ namespace TorroTix
             Stream stream = new MemoryStream(Encoding.UTF8.GetBytes(XML));
             XmlSerializer szer = new XmlSerializer(typeof(ZallenorInfo));
             var data = (ZallenorInfo)szer.Deserialize(stream);
-            var v = data.Ver;
-            Console.WriteLine("Version={0}", v);
+            Console.WriteLine("Version={0}", data.Ver);
             foreach (Event p in data.Events)
             {
                 // Prints "ZallenorEvent: Test example4" and so on, showing the item mapping took

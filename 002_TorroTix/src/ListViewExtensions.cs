@@ -22,21 +22,21 @@ namespace TorroTix
         {
             // The list view does not own sort arrows; they are format bits on its separate header
             // control, whose handle comes from LVM_GETHEADER.
-            System.IntPtr columnHeader = SendMessage(listViewControl.Handle, (uint)ListViewExtensions.LVM_GETHEADER, System.IntPtr.Zero, System.IntPtr.Zero);
+            System.IntPtr columnHeader = SendMessage(listViewControl.Handle, LVM_GETHEADER, System.IntPtr.Zero, System.IntPtr.Zero);
 
             for (int columnNumber = 0; columnNumber <= listViewControl.Columns.Count - 1; columnNumber++)
             {
                 System.IntPtr columnPtr = new System.IntPtr(columnNumber);
                 // Only the format mask is set, so HDM_GETITEM fills and HDM_SETITEM writes back
                 // fmt alone, leaving text, width and image untouched.
-                ListViewExtensions.HDITEM item = new ListViewExtensions.HDITEM
+                HDITEM item = new HDITEM
                 {
                     mask = HDITEM.Mask.Format
                 };
 
                 // Reading first keeps the other format bits such as alignment, which a blind write
                 // would clear.
-                if (SendMessage(columnHeader, (uint)HDM_GETITEM, columnPtr, ref item) == System.IntPtr.Zero)
+                if (SendMessage(columnHeader, HDM_GETITEM, columnPtr, ref item) == System.IntPtr.Zero)
                 {
                     throw new Win32Exception();
                 }
@@ -74,7 +74,7 @@ namespace TorroTix
                 }
 
                 // update sorting style
-                if (SendMessage(columnHeader, (uint)HDM_SETITEM, columnPtr, ref item) == System.IntPtr.Zero)
+                if (SendMessage(columnHeader, HDM_SETITEM, columnPtr, ref item) == System.IntPtr.Zero)
                 {
                     throw new Win32Exception();
                 }
